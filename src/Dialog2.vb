@@ -1,0 +1,380 @@
+Option Compare Text
+Imports System.IO
+
+Partial Public Class Dialog2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column17 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column19 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column20 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column21 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column15 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column22 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column16 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column23 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column24 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column25 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column26 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents ProgressBar2 As System.Windows.Forms.ProgressBar
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+
+    Private Sub koshin()
+
+        Dim max1 As Integer = DataGridView1.Rows.Count
+        max1 -= 1
+        If max1 < 0 Then Exit Sub
+        Dim pas1 As String = "C:\Zalrivik_Album\注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        Dim backup1 As String = "C:\Zalrivik_Album\注文履歴_backup_" & LoginID & "_" & LoginPW & ".csv"
+        Dim sw1 As StreamWriter
+        Dim hozon1 As String = ""
+        Dim myFileInfo As FileInfo
+        Dim cnt1 As Integer = 0
+        Dim dares As DialogResult
+        Dim i As Integer
+        Dim i1 As Integer
+        If File.Exists(pas1) Then
+            myFileInfo = New FileInfo(pas1)
+
+            If myFileInfo.Length > 0 Then
+                File.Copy(pas1, backup1, True)
+            End If
+        End If
+        Do
+
+            sw1 = New StreamWriter(pas1, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            For i = 0 To max1
+
+                hozon1 = DataGridView1(0, i).Value.ToString
+                For i1 = 1 To 26
+                    hozon1 = hozon1 + "," + DataGridView1(i1, i).Value
+
+                Next
+                sw1.WriteLine(hozon1)
+            Next
+            sw1.Close()
+
+            myFileInfo = New FileInfo(pas1)
+
+            If myFileInfo.Length > 0 Then
+                Exit Do
+
+            Else
+                cnt1 += 1
+                If cnt1 >= 5 Then
+                    dares = MessageBox.Show("履歴データを保存できません。", "保存不能エラー", MessageBoxButtons.RetryCancel, MessageBoxIcon.Error)
+                    If dares = DialogResult.Retry Then
+                        cnt1 = 0
+                    Else
+                        Try
+                            If File.Exists(backup1) Then
+                                myFileInfo = New FileInfo(backup1)
+
+                                If myFileInfo.Length > 0 Then
+                                    File.Copy(backup1, pas1, True)
+
+                                    MsgBox("バックアップへ復元しました。")
+                                    Exit Sub
+                                End If
+                            End If
+                        Catch ex As Exception
+                            MsgBox("バックアップから復元できませんでした。")
+                            Exit Sub
+                        End Try
+                        Exit Do
+                    End If
+                End If
+
+            End If
+
+        Loop
+        LogUP()
+
+    End Sub
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+    Private Sub Dialog2_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+
+    End Sub
+    Private Sub Dialog2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Form10.Show()
+        MenuStrip1.Enabled = True
+
+        Label4.Visible = True
+
+        NumericUpDown1.Value = My.Settings.D2Num1
+        Application.DoEvents()
+        Button4.PerformClick()
+
+        Dim Dflag As Boolean
+        Dim pas1 As String = "C:\Zalrivik_Album\log\onoff_" & LoginID & "_" & LoginPW & ".csv"
+        Dim Fpass1 As String = serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
+        Dim sw1 As StreamWriter
+        Dim er2 As StreamReader
+        Dim hozon1 As String = ""
+        Dim cnt1 As Integer
+
+        Dflag = False
+        Fwatashi = 0
+
+        downloadMain(Fpass1, pas1)
+
+        If Fwatashi = 1 Then
+            Dflag = False
+            Enabler(Dflag)
+
+        End If
+
+
+        If File.Exists(pas1) Then
+
+            er2 = New StreamReader(pas1, System.Text.Encoding.GetEncoding("Shift_JIS"))
+
+            hozon1 = er2.ReadLine()
+
+            er2.Close()
+        Else
+            hozon1 = "OFF"
+
+        End If
+        If hozon1 = "ON" Then
+            Dflag = False
+            Enabler(Dflag)
+
+        Else
+            Dflag = True
+        End If
+
+        Button1.Visible = True
+
+        sakuhyo()
+        If Not Dflag Then
+
+
+        Else
+            hozon1 = "ON"
+            sw1 = New StreamWriter(pas1, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            sw1.WriteLine(hozon1)
+            sw1.Close()
+
+            cnt1 = 0
+            Do
+                Fwatashi = 0
+
+                uploadMain(pas1, Fpass1)
+
+                Enabler(Dflag)
+                If Fwatashi = 1 Then
+                    If cnt1 < 11 Then
+                        System.Threading.Thread.Sleep(10)
+                        cnt1 += 1
+                    Else
+                        RichTextBox1.AppendText(vbCrLf & "サーバーの解放が出来ませんでした。 Dialog2_Load" & Now.ToString("MM/dd HH:mm:ss"))
+                        RichTextBox1.ScrollToCaret()
+                        MsgBox("サーバーの解放が出来ませんでした。サポート窓口へご連絡ください。")
+                        Enabler(False)
+                        Exit Do
+                    End If
+                Else
+                    Exit Do
+
+                End If
+
+            Loop
+
+        End If
+
+        Form3.Button7.Text = "発注画面へ"
+        Form4.Button7.Text = "発注画面へ"
+        Form5.Button1.Text = "発注画面へ"
+        TimerNow1 = Now
+        Timer1.Enabled = True
+        timer_enable()
+        TopMost = False
+        Label4.Visible = False
+
+        Button3.Enabled = True
+        Form10.Close()
+    End Sub
+    Private Sub Enabler(ByVal boo As Boolean)
+        Button1.Enabled = boo
+        Button4.Enabled = boo
+        Button2.Enabled = boo
+        DataGridView1.Enabled = boo
+
+        Label3.Visible = Not boo
+    End Sub
+    Private Sub timer_enable()
+        If Timer1.Enabled = False Then
+            自動更新ToolStripMenuItem.Text = "自動更新：OFF"
+        Else
+            自動更新ToolStripMenuItem.Text = "自動更新：ON"
+        End If
+        TimerNow1 = Now
+    End Sub
+    Private Sub sakuhyo()
+        Dim flag2 As Boolean
+        Dim hozonstr1 As Integer = My.Settings.HozonlistK
+        Dim checkmod As DataGridView = DataGridView1
+        checkmod.Rows.Clear()
+        Dim drt() As String
+        Dim etype1 As Integer
+        Dim pass1 As String = "C:\Zalrivik_Album\注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        Dim Fpass1, Mpass1 As String
+        Dim myFileInfo As FileInfo
+        Dim c As Integer
+        Dim checki As Boolean
+
+        Dim dtate3(,) As String
+        Dim neko As Integer
+        Dim ineko As Integer
+        Dim nyanko As Integer
+        etype1 = 0
+        c = 0
+        Dim RowTheme() As System.Drawing.Color = {Color.White, Color.LightGray}
+        flag2 = False
+        Fpass1 = ""
+        Do
+
+            If File.Exists(pass1) Then
+                myFileInfo = New FileInfo(pass1)
+
+                If myFileInfo.Length > 0 Then
+                    Dim parser As New FileIO.TextFieldParser(pass1, System.Text.Encoding.GetEncoding("Shift_JIS"))
+
+                    parser.TextFieldType = FileIO.FieldType.Delimited
+                    parser.SetDelimiters(",")
+
+                    While parser.EndOfData = False
+                        drt = parser.ReadFields()
+                        If drt(2) <> "" Then
+                            If drt.Length > 25 Then
+                                If Val(drt(3)) = 0 Then
+                                    checkmod.Rows.Add(CBool(drt(0)), drt(1), drt(2), "未取得", drt(4), drt(5), drt(6), drt(7), drt(8), drt(9), drt(10), drt(11), drt(12), drt(13), drt(14), drt(15), drt(16), drt(17), drt(18), drt(19), drt(20), drt(21), drt(22), drt(23), drt(24), drt(25), drt(26))
+
+                                Else
+                                    checkmod.Rows.Add(CBool(drt(0)), drt(1), drt(2), Val(drt(3)).ToString("0000"), drt(4), drt(5), drt(6), drt(7), drt(8), drt(9), drt(10), drt(11), drt(12), drt(13), drt(14), drt(15), drt(16), drt(17), drt(18), drt(19), drt(20), drt(21), drt(22), drt(23), drt(24), drt(25), drt(26))
+
+                                End If
+                            Else
+                                If Val(drt(3)) = 0 Then
+                                    checkmod.Rows.Add(CBool(drt(0)), drt(1), drt(2), "未取得", drt(4), drt(5), drt(6), drt(7), drt(8), drt(9), drt(10), drt(11), drt(12), drt(13), drt(14), drt(15), drt(16), drt(17), drt(18), drt(19), drt(20), drt(21), drt(22), "", "", "", "")
+
+                                Else
+                                    checkmod.Rows.Add(CBool(drt(0)), drt(1), drt(2), Val(drt(3)).ToString("0000"), drt(4), drt(5), drt(6), drt(7), drt(8), drt(9), drt(10), drt(11), drt(12), drt(13), drt(14), drt(15), drt(16), drt(17), drt(18), drt(19), drt(20), drt(21), drt(22), "", "", "", "")
+
+                                End If
+                            End If
+
+
+                            c += 1
+
+                        End If
+
+
+                    End While
+
+                    parser.Dispose()
+
+                    checkmod.Sort(Column2, System.ComponentModel.ListSortDirection.Descending)
+                    ReDim dtate3(26, c - 1)
+
+                    checki = False
+                    etype1 = c
+                    c = 0
+                    For neko = 0 To hozonstr1 - 1
+                        If neko < etype1 Then
+                            checki = CBool(checkmod.Item(0, neko).Value)
+                            For ineko = 1 To 26
+                                dtate3(ineko, neko) = checkmod.Item(ineko, neko).Value
+
+                            Next
+                            c += 1
+                        End If
+
+                    Next
+                    checkmod.Rows.Clear()
+                    For nyanko = 0 To c - 1
+                        If nyanko < NumericUpDown1.Value Then
+
+                            If Deleteyo.ContainsKey(dtate3(3, nyanko)) = False Then
+                                Deleteyo.Add(dtate3(3, nyanko), LoginID & "_" & LoginPW)
+                            End If
+                            checkmod.Rows.Add(checki, dtate3(1, nyanko), dtate3(2, nyanko), dtate3(3, nyanko), dtate3(4, nyanko), dtate3(5, nyanko), dtate3(6, nyanko), dtate3(7, nyanko), dtate3(8, nyanko), dtate3(9, nyanko), dtate3(10, nyanko), dtate3(11, nyanko), dtate3(12, nyanko), dtate3(13, nyanko), dtate3(14, nyanko), dtate3(15, nyanko), dtate3(16, nyanko), dtate3(17, nyanko), dtate3(18, nyanko), dtate3(19, nyanko), dtate3(20, nyanko), dtate3(21, nyanko), dtate3(22, nyanko), dtate3(23, nyanko), dtate3(24, nyanko), dtate3(25, nyanko), dtate3(26, nyanko))
+                        End If
+                    Next
+
+                    If flag2 Then
+                        MsgBox("履歴データ不良につき前回のバックアップを表示しました。")
+                    End If
+                    Exit Do
+
+                Else
+                    If flag2 = False Then
+                        pass1 = "C:\Zalrivik_Album\注文履歴_backup_" & LoginID & "_" & LoginPW & ".csv"
+                        flag2 = True
+                    Else
+                        MsgBox("履歴データ不良")
+                        Exit Do
+                    End If
+                End If
+
+            Else
+                Exit Sub
+            End If
+
+
+        Loop
+
+
+        Fpass1 = serverftp2 & "log/log2_" & LoginID & "_" & LoginPW & ".csv"
+        Mpass1 = "C:\Zalrivik_Album\注文履歴_L_" & LoginID & "_" & LoginPW & ".csv"
+
+        Chumonjoukyo.Clear()
+
+        Fwatashi = 0
+
+        downloadMain(Fpass1, Mpass1)
+
+
+        If Fwatashi = 0 Then
+            If File.Exists(Mpass1) Then
+
+                Dim parser As New FileIO.TextFieldParser(Mpass1, System.Text.Encoding.GetEncoding("Shift_JIS"))
+
+                parser.TextFieldType = FileIO.FieldType.Delimited
+                parser.SetDelimiters(",")
+
+                While parser.EndOfData = False
+                    drt = parser.ReadFields()
+                    If Chumonjoukyo.ContainsKey(CInt(Val(drt(0)))) = False Then
+                        Chumonjoukyo.Add(CInt(Val(drt(0))), drt(1))
+                    End If
+
+                End While
+
+                parser.Dispose()
+
+                irotuke()
+            End If
+
+        End If
+        koshin()
+    End Sub
+
+End Class

@@ -1,0 +1,465 @@
+Option Compare Text
+Public Class M1_Form1
+    Dim starttime As DateTime
+    Dim nowtime As DateTime
+    Dim endtime As DateTime
+    Dim Hei1 As Boolean
+
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        starttime = DateTime.Now
+        endtime = starttime.AddMinutes(5)
+        '終了時刻
+        '5分後にタイマー停止する
+        Timer1.Interval = 1000
+        '1秒毎に更新(1000msec)
+
+        TextBox1.Text = LoginID
+        TextBox2.Text = LoginPW
+
+        If LoginID = "" Or LoginPW = "" Then
+            Me.Width = 650
+            Timer1.Enabled = False
+            Exit Sub
+        End If
+        Me.Width = 500
+        Timer1.Enabled = True
+        Label1.Text = Now.ToString("MM/dd HH:mm")
+
+        Hei1 = False
+        listup()
+        listoutdata()
+
+        Timer1.Enabled = True
+    End Sub
+
+    Private Sub listup()
+        'outfilelist2を表示に反映
+        Dim path1 As String = "c:\zalrivik_album\infomation"
+
+        'フォルダがない場合は作成 
+        If System.IO.Directory.Exists(path1) = False Then
+            System.IO.Directory.CreateDirectory(path1)
+        End If
+        Dim path1a As String = path1 & "\outfilelist2.csv"
+        If IO.File.Exists(path1a) = False Then
+            Exit Sub
+        End If
+
+        With DataGridView1
+            Dim count1, count2, i As Integer
+            Dim line2() As String
+            count1 = 0
+            count2 = 0
+            Dim ss As String
+            ss = ""
+
+
+            Dim objReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(path1a, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            objReader2.TextFieldType = FileIO.FieldType.Delimited
+            objReader2.SetDelimiters(",")
+            .Rows.Clear()
+            Do While Not objReader2.EndOfData
+                line2 = objReader2.ReadFields()
+
+                .Rows.Add(line2(0), line2(1), line2(2))
+            Loop
+            objReader2.Dispose()
+
+
+            Dim j As Integer
+            j = .Rows.Count - 1
+            count1 = 0
+            count2 = 0
+            For i = 0 To j
+                If .Item(0, i).Value = "新規" Then
+                    .Rows(i).DefaultCellStyle.BackColor = Color.LightPink
+                    count2 = count2 + 1
+                ElseIf .Item(0, i).Value = "未読" Then
+                    .Rows(i).DefaultCellStyle.BackColor = Color.Yellow
+                    count1 = count1 + 1
+                Else
+                    .Rows(i).DefaultCellStyle.BackColor = Color.White
+                End If
+            Next
+
+
+            Label4.Text = "新規：" + count2.ToString + " 件"
+            Label5.Text = "未読：" + count1.ToString + " 件"
+            .Sort(Column3, System.ComponentModel.ListSortDirection.Descending)
+            Button2.Anchor = AnchorStyles.None
+
+            If j > 1 And Hei1 = False Then
+                Hei1 = True
+                If j < 11 Then
+                    Me.Height = Me.Height + 21 * (j - 1)
+                Else
+                    Me.Height = Me.Height + 210
+                End If
+            End If
+        End With
+
+
+    End Sub
+
+
+    Private Sub listoutdata()
+        '最新情報データを確認する
+
+        listsave()
+
+        LoginID = TextBox1.Text
+        LoginPW = TextBox2.Text
+
+        With DataGridView1
+            Dim j As Integer
+            j = .Rows.Count - 1
+            Dim i As Integer
+            Dim count1, count2 As Integer
+            count1 = 0
+            count2 = 0
+            Dim line1() As String
+            Dim ss, str1 As String
+            ss = ""
+            Dim path1 As String = "c:\zalrivik_album\infomation"
+            'フォルダがない場合は作成 
+            If System.IO.Directory.Exists(path1) = False Then
+                System.IO.Directory.CreateDirectory(path1)
+            End If
+
+            Dim path1a As String
+            Dim str2, str6, str7 As String
+            Dim sw1 As IO.StreamWriter
+
+
+            'Web
+            'Web
+            'Web
+            'Web
+            'Web
+            Dim strPUpload As String = serverftp & "info/" & LoginID & "_" & LoginPW & "/" & "fotoever_deletelistout.cgi"
+
+            Dim postData As System.Collections.Specialized.NameValueCollection
+            postData = New System.Collections.Specialized.NameValueCollection()
+            Dim wClient As New System.Net.WebClient()
+
+
+            path1a = path1 & "\outfilelist2.csv"
+
+            Dim dicFavShortName As New Dictionary(Of String, String)
+
+            .Rows.Clear()
+            If IO.File.Exists(path1a) = True Then
+                Dim objReader1 As New Microsoft.VisualBasic.FileIO.TextFieldParser(path1a, System.Text.Encoding.GetEncoding("Shift_JIS"))
+                objReader1.TextFieldType = FileIO.FieldType.Delimited
+                objReader1.SetDelimiters(",")
+
+                Do While Not objReader1.EndOfData
+                    Dim csvXXX = objReader1.ReadFields
+                    ' 2・3カラム目をキーにして、1カラム目を値としてディクショナリに登録
+                    str2 = csvXXX(1) & "_" & csvXXX(2)
+                    If Not dicFavShortName.ContainsKey(str2) Then
+                        dicFavShortName.Add(str2, csvXXX(0))
+                    End If
+                Loop
+                objReader1.Dispose()
+            End If
+
+
+            path1a = path1 & "\outfilelist.csv"
+
+            str2 = "./"
+            Dim retBytes As Byte()
+            postData.Add("pdir1", str2)
+
+            Try
+                retBytes = wClient.UploadValues(strPUpload, postData)
+            Catch ex As Exception
+                MsgBox("予期せぬエラーが発生しました。")
+                Me.Close()
+                Exit Sub
+            End Try
+            wClient.Dispose()
+
+            Dim count3 As Integer
+            count3 = 0
+            str6 = ""
+100:
+            Try
+                My.Computer.Network.DownloadFile(serverftp2 & "info/" & LoginID & "_" & LoginPW & "/output.csv", path1a, "YOUR_FTP_USER", "YOUR_FTP_PASSWORD", False, 1000, True)
+            Catch ex As Exception
+                count3 = count3 + 1
+                If count3 < 11 Then
+                    GoTo 100
+                End If
+
+                MsgBox("予期せぬエラーが発生しました。")
+                Me.Close()
+                Exit Sub
+            End Try
+
+            'Web
+            'Web
+            'Web
+            'Web
+            'Web
+
+
+            Dim strInput As String
+
+            Dim sr As New System.IO.StreamReader(path1a, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            strInput = sr.ReadToEnd
+            sr.Close()
+
+            ' 変更がなければ次へ
+            If str2 = strInput And str2 <> "" Then
+                Exit Sub
+            End If
+
+            str7 = ""
+
+            Dim objReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(path1a, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            objReader2.TextFieldType = FileIO.FieldType.Delimited
+            objReader2.SetDelimiters(",")
+
+            Do While Not objReader2.EndOfData
+                Dim csvXXX = objReader2.ReadFields
+                str1 = csvXXX(0).Replace(".cgi", "")
+                str1 = str1.Replace(".csv", "")
+                str1 = str1.Replace("lib", "")
+                If str1 = csvXXX(0) Then
+
+                    Dim strings As String() = str1.Split("_"c)
+                    str2 = Mid(strings(0), 1, 4) & "/" & Mid(strings(0), 5, 2) & "/" & Mid(strings(0), 7, 2) & " " & Mid(strings(0), 9, 2) & ":" & Mid(strings(0), 11, 2) & ":" & Mid(strings(0), 13, 2)
+
+                    If dicFavShortName.ContainsKey(strings(1) & "_" & str2) Then
+                        str7 = dicFavShortName.Item(strings(1) & "_" & str2)
+                    Else
+                        str7 = "新規"
+                    End If
+                    .Rows.Add(str7, strings(1), str2)
+                End If
+            Loop
+            objReader2.Dispose()
+
+
+
+            j = .Rows.Count - 1
+            count1 = 0
+            count2 = 0
+
+            path1a = path1 & "\outfilelist2.csv"
+
+            sw1 = New IO.StreamWriter(path1a, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+
+
+            For i = 0 To j
+                If .Item(0, i).Value = "新規" Then
+                    .Rows(i).DefaultCellStyle.BackColor = Color.LightPink
+                    count2 = count2 + 1
+                ElseIf .Item(0, i).Value = "未読" Then
+                    .Rows(i).DefaultCellStyle.BackColor = Color.Yellow
+                    count1 = count1 + 1
+                Else
+                    .Rows(i).DefaultCellStyle.BackColor = Color.White
+                End If
+
+                sw1.WriteLine(.Item(0, i).Value + "," + .Item(1, i).Value + "," + .Item(2, i).Value)
+
+            Next
+
+            sw1.Close()
+
+
+            Label4.Text = "新規：" + count2.ToString + " 件"
+            Label5.Text = "未読：" + count1.ToString + " 件"
+            .Sort(Column3, System.ComponentModel.ListSortDirection.Descending)
+
+            Label1.Text = Now.ToString("MM/dd HH:mm")
+            If j > 1 And Hei1 = False Then
+                Hei1 = True
+                If j < 11 Then
+                    Me.Height = Me.Height + 21 * (j - 1)
+                Else
+                    Me.Height = Me.Height + 210
+                End If
+            End If
+        End With
+    End Sub
+
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+
+        Dim count1 As Integer
+        count1 = 0
+        Dim path1 As String = "C:\Zalrivik_Album\infomation.txt"
+
+        '残りの秒数を取得
+        count1 = endtime.Subtract(Now).TotalSeconds
+
+        '画面を更新
+        Application.DoEvents()
+
+        If endtime < DateTime.Now Then
+            starttime = DateTime.Now
+            endtime = starttime.AddMinutes(5)
+            Timer1.Enabled = False
+
+            Label1.Text = Now.ToString("MM/dd HH:mm")
+
+            '更新処理を呼出
+            listoutdata()
+        End If
+        Timer1.Enabled = True    '1秒毎に更新(1000msec)
+    End Sub
+
+    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click, Label4.Click, Label5.Click
+        Label1.Text = Now.ToString("MM/dd HH:mm")
+        Hei1 = False
+        Me.Height = 118
+        listoutdata()
+        Timer1.Enabled = True
+    End Sub
+
+    Private Sub listsave()
+
+        LoginID = TextBox1.Text
+        LoginPW = TextBox2.Text
+
+        Dim str1 As String
+        str1 = ""
+        With DataGridView1
+            Dim path1 As String = "c:\zalrivik_album\infomation"
+            Dim j As Integer
+            j = .Rows.Count - 1
+            Dim i As Integer
+
+            Dim count1, count2 As Integer
+            count1 = 0
+            count2 = 0
+            Dim sw1 As IO.StreamWriter
+            Dim path1a As String
+            path1a = path1 & "\outfilelist2.csv"
+            count1 = 0
+            count2 = 0
+
+            Dim sw2 As IO.StreamWriter
+            Dim path2a As String = path1 & "\outfilelist2.csv"
+
+            'フォルダがない場合は作成 
+            If System.IO.Directory.Exists(path1) = False Then
+                System.IO.Directory.CreateDirectory(path1)
+            End If
+
+            sw2 = New IO.StreamWriter(path2a, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+
+            For i = 0 To j
+                If .Item(0, i).Value = "新規" Then
+                    .Rows(i).DefaultCellStyle.BackColor = Color.LightPink
+                    count2 = count2 + 1
+                    count1 = count1 + 1
+                ElseIf .Item(0, i).Value = "未読" Then
+                    .Rows(i).DefaultCellStyle.BackColor = Color.Yellow
+                    count1 = count1 + 1
+                Else
+                    .Rows(i).DefaultCellStyle.BackColor = Color.White
+                End If
+                sw2.WriteLine(.Item(0, i).Value + "," + .Item(1, i).Value + "," + .Item(2, i).Value)
+
+            Next
+            sw2.Close()
+            Label4.Text = "新規：" + count2.ToString + " 件"
+            Label5.Text = "未読：" + count1.ToString + " 件"
+        End With
+    End Sub
+
+    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
+        '行列の位置が0始まり
+        Dim intRow As Integer
+        Dim intColumn As Integer
+
+        If e.ColumnIndex = 1 And e.RowIndex > -1 Then
+            intRow = e.RowIndex
+            intColumn = e.ColumnIndex
+            Dim count1 As Integer
+            Dim path1, str1 As String
+            Dim sr As IO.StreamReader
+            count1 = 0
+            LoginID = TextBox1.Text
+            LoginPW = TextBox2.Text
+
+            With DataGridView1
+                path1 = .Item(2, intRow).Value
+                path1 = path1.Replace("/", "")
+                path1 = path1.Replace(":", "")
+                path1 = path1.Replace(" ", "")
+                path1 = path1 + "_" + .Item(1, intRow).Value
+
+                M1_Dialog1.Text = .Item(1, intRow).Value
+                M1_Dialog1.RichTextBox1.Text = ""
+                str1 = "c:\zalrivik_album\infomation\" & path1
+
+                Dim str2, str3 As String
+
+                str2 = LoginID + "_" + LoginPW
+                str3 = serverftp2 & "info/" & str2 & "/" & path1
+
+                If Not IsInsideFolder("c:\zalrivik_album\infomation", str1) Then
+                    MsgBox("予期せぬエラーが発生しました。")
+
+                    Exit Sub
+                End If
+
+200:
+                Try
+                    My.Computer.Network.DownloadFile(str3, str1, "YOUR_FTP_USER", "YOUR_FTP_PASSWORD", False, 1000, True)
+                Catch ex As Exception
+                    count1 = count1 + 1
+                    If count1 < 11 Then
+                        GoTo 200
+                    End If
+
+                    MsgBox("予期せぬエラーが発生しました。")
+
+                    Exit Sub
+                End Try
+
+                sr = New IO.StreamReader(str1, System.Text.Encoding.GetEncoding("Shift_JIS"))
+                M1_Dialog1.RichTextBox1.Text = sr.ReadToEnd()
+                sr.Close()
+
+                M1_Dialog1.ShowDialog()
+
+                .Item(0, intRow).Value = "既読"
+            End With
+
+        End If
+
+        Button1.PerformClick()
+
+    End Sub
+
+    Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        listsave()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Hei1 = False
+        listsave()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Height = 118
+    End Sub
+
+    Private Shared Function IsInsideFolder(ByVal baseDir As String, ByVal filePath As String) As Boolean
+        Try
+            Dim root As String = IO.Path.GetFullPath(baseDir).TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
+            Dim full As String = IO.Path.GetFullPath(filePath)
+            Return full.StartsWith(root, StringComparison.OrdinalIgnoreCase)
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+End Class
