@@ -18,7 +18,7 @@ Partial Public Class Dialog2
         ii = DataGridView1.Rows.Count - 1
 
         Dim pcount As Integer = 0
-        Dim folderPath As String = "c:\zalrivik_album\SL"
+        Dim folderPath As String = "C:/Zalrivik_Album/SL"
 
 
         If Directory.Exists(folderPath) = False Then
@@ -36,7 +36,7 @@ Partial Public Class Dialog2
         ngurl = serverftp + "galnetor_deletelistout.cgi"
         Dim dlg As New System.Collections.Specialized.NameValueCollection
         Dim wc As New System.Net.WebClient
-        w8 = folderPath + "\outfilelist.csv"
+        w8 = folderPath + "/outfilelist.csv"
         w1 = ""
         With Form9.RichTextBox1
             .Text = "注文データアップロード開始：" + Now.ToString("yyyy/MM/dd")
@@ -74,7 +74,7 @@ Partial Public Class Dialog2
             .AppendText(vbCrLf + "メールヘッダ　ダウンロード開始：" + Now.ToString("HH/mm/ss"))
             retry7:
             Try
-                My.Computer.Network.DownloadFile(serverftp2 + "mail\mailheader.txt", "C:\Zalrivik_Album\files\mailheader", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                My.Computer.Network.DownloadFile(serverftp2 + "mail\mailheader.txt", "C:/Zalrivik_Album/files/mailheader", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                 .AppendText("　⇒　メールヘッダ ダウンロード成功")
 
             Catch ex As Exception
@@ -88,7 +88,7 @@ Partial Public Class Dialog2
             .AppendText(vbCrLf + "メールフッタ　ダウンロード開始：" + Now.ToString("HH/mm/ss"))
             retry8:
             Try
-                My.Computer.Network.DownloadFile(serverftp2 + "mail\mailfooter.txt", "C:\Zalrivik_Album\files\mailfooter", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                My.Computer.Network.DownloadFile(serverftp2 + "mail\mailfooter.txt", "C:/Zalrivik_Album/files/mailfooter", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                 .AppendText("　⇒　メールフッタ ダウンロード成功")
             Catch ex As Exception
                 downloadcount += 1
@@ -160,7 +160,7 @@ Partial Public Class Dialog2
                 Or DataGridView1(1, i).Value = "再注文" _
                 Or DataGridView1(1, i).Value = "送信中" Then
 
-                w6 = folderPath + "\" + OrderCount.ToString
+                w6 = folderPath + "/" + OrderCount.ToString
                 sw = New StreamWriter(w6, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
 
                 sw.Write(LoginID + "_" + LoginPW + "_" + Now.ToString("yyyy_MM_dd_HH_mm_ss"))
@@ -210,10 +210,10 @@ Partial Public Class Dialog2
         Dim baita As Integer
 
         'メールヘッダーフッター取得
-        sr = New StreamReader("C:\Zalrivik_Album\files\mailheader", System.Text.Encoding.GetEncoding("Shift_JIS"))
+        sr = New StreamReader("C:/Zalrivik_Album/files/mailheader", System.Text.Encoding.GetEncoding("Shift_JIS"))
         Mailheader1 = sr.ReadToEnd()
         sr.Close()
-        sr = New StreamReader("C:\Zalrivik_Album\files\mailfooter", System.Text.Encoding.GetEncoding("Shift_JIS"))
+        sr = New StreamReader("C:/Zalrivik_Album/files/mailfooter", System.Text.Encoding.GetEncoding("Shift_JIS"))
         Mailfooter1 = sr.ReadToEnd()
         sr.Close()
 
@@ -235,7 +235,7 @@ Partial Public Class Dialog2
                 Application.DoEvents()
                 RichTextBox1.AppendText(vbCrLf + "注文番号：" + DataGridView1(3, i).Value + " を送信開始" + Now.ToString("MM/dd HH:mm:ss"))
                 RichTextBox1.ScrollToCaret()
-                w6 = "C:\Zalrivik_Album\image_info.csv"
+                w6 = "C:/Zalrivik_Album/image_info.csv"
                 tw = New StreamWriter(w6, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
                 Dim dd() As Object
                 dd = New Object(3) {"A", "B", "C", "D"}
@@ -411,7 +411,7 @@ FF1:
 
                 End With
                 Try
-                    w6 = "C:\Zalrivik_Album\log\" + LoginID + "_" + LoginPW + "_" + DataGridView1(3, i).Value + "_log.txt"
+                    w6 = "C:/Zalrivik_Album/log/" + LoginID + "_" + LoginPW + "_" + DataGridView1(3, i).Value + "_log.txt"
                     tw = New StreamWriter(w6, False, System.Text.Encoding.GetEncoding("Shift_JIS")) '書き込むファイルが既に存在している場合は、上書きする
                     tw.Write(w11)                                                                   'StreamWriterのWriteメソッドで書き込む
                 Catch ex As Exception
@@ -430,7 +430,7 @@ FF1:
                 End With
 
                 Try
-                    w6 = "C:\Zalrivik_Album\infomation\Order_No." + DataGridView1(3, i).Value + "_" + LoginID + "_" + LoginPW + ".txt"
+                    w6 = "C:/Zalrivik_Album/infomation/Order_No." + DataGridView1(3, i).Value + "_" + LoginID + "_" + LoginPW + ".txt"
                     tw = New StreamWriter(w6, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
                     tw.Write(w15)
                 Catch ex As Exception

@@ -22,7 +22,7 @@ Partial Public Class Dialog2
     Private Sub LogUP()
         ' The local history file and its server copy share the ID_PW suffix, so each login maps to
         ' its own file.
-        Dim aname As String = "C:\Zalrivik_Album\注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        Dim aname As String = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
         Dim serversaki As String = "" & serverftp2 & "log/log_" & LoginID & "_" & LoginPW & ".csv" 'ファイルのアップロード先
 
 
@@ -41,7 +41,7 @@ Partial Public Class Dialog2
     End Sub
 
     Private Sub LogUP2()
-        Dim aname As String = "C:\Zalrivik_Album\注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        Dim aname As String = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
         Dim serversaki As String = "" & serverftp2 & "log/log_" & LoginID & "_" & LoginPW & ".csv" 'ファイルのアップロード先
 
         Dim form As RichTextBox = M1_Dialog1.RichTextBox1
@@ -153,7 +153,7 @@ Partial Public Class Dialog2
 
                     Dim aryFileName As String
                     For Each aryFileName In _
-                            System.IO.Directory.GetFiles("C:\Zalrivik_Album\infomation", "*.txt", _
+                            System.IO.Directory.GetFiles("C:/Zalrivik_Album/infomation", "*.txt", _
                             System.IO.SearchOption.TopDirectoryOnly)
 
 
@@ -314,7 +314,7 @@ Partial Public Class Dialog2
         Dim field() As String
         Dim loopcount As Integer = 0
         Dim TLeft As String = ""
-        fname = "c:\zalrivik_album\infomation"
+        fname = "C:/Zalrivik_Album/infomation"
 
 
         If System.IO.Directory.Exists(fname) = False Then
@@ -335,7 +335,7 @@ Partial Public Class Dialog2
         Dim postData As New Specialized.NameValueCollection()
         Dim wc As New WebClient()
         Dim UploadResult() As Byte
-        dnload = "" & fname & "\output" & LoginID & "_" & LoginPW & ".csv"
+        dnload = "" & fname & "/output" & LoginID & "_" & LoginPW & ".csv"
 
         TRI = LoginID & "_" & LoginPW
         postData.Add("pdir1", TRI)  '記号化ID＆PWでログイン
@@ -427,7 +427,7 @@ Partial Public Class Dialog2
 
                         Do While True
                             Try
-                                My.Computer.Network.DownloadFile(susumu, "" & fname & "\" & TRI & "_" & Yakaruguwa(1) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                                My.Computer.Network.DownloadFile(susumu, "" & fname & "/" & TRI & "_" & Yakaruguwa(1) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                             Catch ex As Exception
                                 ' errcheck is not reset between files in this call, so at most 10
                                 ' retries are spent across all detail files together. A file that
@@ -449,7 +449,7 @@ Partial Public Class Dialog2
                         TRI = DNmeisaiA(1).Replace(".txt", "")
                         Do While True
                             Try
-                                My.Computer.Network.DownloadFile(susumu, "" & fname & "\" & TRI & "_" & DNmeisaiA(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                                My.Computer.Network.DownloadFile(susumu, "" & fname & "/" & TRI & "_" & DNmeisaiA(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                             Catch ex As Exception
                                 errcheck = errcheck + 1
 
@@ -485,7 +485,7 @@ Partial Public Class Dialog2
         Call timer_enable()
 
         Dim oku As String = "" & LoginID & "_" & LoginPW
-        Dim torikomu As String = "c:\zalrivik_album\SL\check.ini"
+        Dim torikomu As String = "C:/Zalrivik_Album/SL/check.ini"
         Dim SAKI As String = "" & serverftp2 & "order/" & LoginID & "_" & LoginPW & "/index.html"
         Dim counter1 As Integer = 0
         Do While True
@@ -509,7 +509,7 @@ Partial Public Class Dialog2
 
         Dim fname As String
         Dim checkm As String = ""
-        fname = "C:\Zalrivik_Album\注文履歴_" & oku & ".csv"
+        fname = "C:/Zalrivik_Album/注文履歴_" & oku & ".csv"
         RichTextBox1.AppendText(vbNewLine & "受注情報を受信開始" & Now.ToString("MM/dd HH:mm:ss"))
         RichTextBox1.ScrollToCaret()
         Call koshin()
@@ -540,7 +540,7 @@ Partial Public Class Dialog2
             Dim fnameslog As String
             Dim Toutyaku As String
             Dim onoff As String = ""
-            fnameslog = "C:\Zalrivik_Album\log\onoff_" & LoginID & "_" & LoginPW & ".csv"
+            fnameslog = "C:/Zalrivik_Album/log/onoff_" & LoginID & "_" & LoginPW & ".csv"
             Toutyaku = "" & serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
             onoff = "OFF"
             Dim stw As IO.StreamWriter
@@ -596,7 +596,7 @@ Partial Public Class Dialog2
         Dim fnameslog As String
         Dim Toutyaku As String
         Dim onoff As String = ""
-        fnameslog = "C:\Zalrivik_Album\log\onoff_" & LoginID & "_" & LoginPW & ".csv"
+        fnameslog = "C:/Zalrivik_Album/log/onoff_" & LoginID & "_" & LoginPW & ".csv"
         Toutyaku = "" & serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
         onoff = "OFF"
         Dim stw As IO.StreamWriter

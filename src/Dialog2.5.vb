@@ -296,8 +296,8 @@ Partial Public Class Dialog2
 
     Private Sub deletefiles()
 
-        Dim path0 As String = "C:\Zalrivik_Album\log"
-        Dim path00 As String = "C:\Zalrivik_Album\infomation"
+        Dim path0 As String = "C:/Zalrivik_Album/log"
+        Dim path00 As String = "C:/Zalrivik_Album/infomation"
         Dim fi As System.IO.FileInfo
 
 

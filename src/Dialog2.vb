@@ -38,8 +38,8 @@ Partial Public Class Dialog2
         Dim max1 As Integer = DataGridView1.Rows.Count
         max1 -= 1
         If max1 < 0 Then Exit Sub
-        Dim pas1 As String = "C:\Zalrivik_Album\注文履歴_" & LoginID & "_" & LoginPW & ".csv"
-        Dim backup1 As String = "C:\Zalrivik_Album\注文履歴_backup_" & LoginID & "_" & LoginPW & ".csv"
+        Dim pas1 As String = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        Dim backup1 As String = "C:/Zalrivik_Album/注文履歴_backup_" & LoginID & "_" & LoginPW & ".csv"
         Dim sw1 As StreamWriter
         Dim hozon1 As String = ""
         Dim myFileInfo As FileInfo
@@ -122,7 +122,7 @@ Partial Public Class Dialog2
         Button4.PerformClick()
 
         Dim Dflag As Boolean
-        Dim pas1 As String = "C:\Zalrivik_Album\log\onoff_" & LoginID & "_" & LoginPW & ".csv"
+        Dim pas1 As String = "C:/Zalrivik_Album/log/onoff_" & LoginID & "_" & LoginPW & ".csv"
         Dim Fpass1 As String = serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
         Dim sw1 As StreamWriter
         Dim er2 As StreamReader
@@ -234,7 +234,7 @@ Partial Public Class Dialog2
         checkmod.Rows.Clear()
         Dim drt() As String
         Dim etype1 As Integer
-        Dim pass1 As String = "C:\Zalrivik_Album\注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        Dim pass1 As String = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
         Dim Fpass1, Mpass1 As String
         Dim myFileInfo As FileInfo
         Dim c As Integer
@@ -326,7 +326,7 @@ Partial Public Class Dialog2
 
                 Else
                     If flag2 = False Then
-                        pass1 = "C:\Zalrivik_Album\注文履歴_backup_" & LoginID & "_" & LoginPW & ".csv"
+                        pass1 = "C:/Zalrivik_Album/注文履歴_backup_" & LoginID & "_" & LoginPW & ".csv"
                         flag2 = True
                     Else
                         MsgBox("履歴データ不良")
@@ -343,7 +343,7 @@ Partial Public Class Dialog2
 
 
         Fpass1 = serverftp2 & "log/log2_" & LoginID & "_" & LoginPW & ".csv"
-        Mpass1 = "C:\Zalrivik_Album\注文履歴_L_" & LoginID & "_" & LoginPW & ".csv"
+        Mpass1 = "C:/Zalrivik_Album/注文履歴_L_" & LoginID & "_" & LoginPW & ".csv"
 
         Chumonjoukyo.Clear()
 

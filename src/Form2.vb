@@ -51,7 +51,7 @@ Public Class Form2
 
         csvfile3 = ComboBox1.Text & "_" & MaskedTextBox1.Text & ".csv"
 
-        sFilePath = "C:\Zalrivik_Album\IDPW.int"
+        sFilePath = "C:/Zalrivik_Album/IDPW.int"
         intCount002 = 0
 
         Do
@@ -84,7 +84,7 @@ retry1:
         LoginPW = MaskedTextBox1.Text
         toroku_ID = LoginID & "_" & LoginPW
 
-        Dim tempDir1 As String = "c:\zalrivik_album\SL\check.ini"
+        Dim tempDir1 As String = "C:/Zalrivik_Album/SL/check.ini"
         Dim url1 As String = serverftp2 & "order/" & toroku_ID & "/index.html"
         intCount002 = 0
 
@@ -145,7 +145,7 @@ retry2:
 
         intCount002 = 0     '2020.4.1 
 
-        fileName1 = "C:\Zalrivik_Album\AlbumItems_" & LoginID & "_" & LoginPW & ".csv"
+        fileName1 = "C:/Zalrivik_Album/AlbumItems_" & LoginID & "_" & LoginPW & ".csv"
         downloadULR = serverftp2 & "CustomerSettei/customerset_" & csvfile3
         downloadMain(downloadULR, fileName1)
 
@@ -190,7 +190,7 @@ retry2:
         intCount002 = 0     '2020.4.1 
         '注文履歴データダウンロード
 
-        fileName1 = "C:\Zalrivik_Album\注文履歴_" & csvfile3
+        fileName1 = "C:/Zalrivik_Album/注文履歴_" & csvfile3
         downloadULR = serverftp2 & "log/log_" & csvfile3
         downloadMain(downloadULR, fileName1)
 
@@ -214,7 +214,7 @@ retry2:
         Dim intCount002 As Integer
 
         downloadULR = serverftp2 & "info/index.htm"
-        file1 = "C:\Zalrivik_Album\おしらせ.htm"
+        file1 = "C:/Zalrivik_Album/おしらせ.htm"
         intCount002 = 0
 
         WebBrowser1.Visible = False
@@ -276,7 +276,7 @@ retry:
         up_check()
 
 
-        If Not IO.File.Exists(System.Environment.GetFolderPath(System.Environment.SpecialFolder.DesktopDirectory) & "\Zalrivik_Album.lnk") Then
+        If Not IO.File.Exists(System.Environment.GetFolderPath(System.Environment.SpecialFolder.DesktopDirectory) & "/Zalrivik_Album.lnk") Then
             Select Case MessageBox.Show("ショートカットをデスクトップに作成しますか？", "ショートカット作成", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 Case System.Windows.Forms.DialogResult.Yes
                     Shortcutmake()
@@ -305,10 +305,10 @@ retry:
 
         retrycount = 0
         verup = 0
-        url1 = "http://www.album-updates.example/album/appli/Album_neo_up.exe"
-        url2 = "http://www.album-updates.example/album/appli/upgrade.ini"
-        disDirFile = "C:\Zalrivik_Album"
-        ifile1 = "http://www.album-updates.example/album/appli/upgrade.htm"
+        url1 = My.Settings.UpgradeURL & "Album_neo_up.exe"
+        url2 = My.Settings.UpgradeURL & "upgrade.ini"
+        disDirFile = "C:/Zalrivik_Album"
+        ifile1 = My.Settings.UpgradeURL & "upgrade.htm"
 
         sversion = My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString & My.Application.Info.Version.Build.ToString
 
@@ -320,7 +320,7 @@ retry:
 
 retry3:
         Try
-            My.Computer.Network.DownloadFile(url2, disDirFile & "\upgrade.ini", "", "", False, 50000, True)
+            My.Computer.Network.DownloadFile(url2, disDirFile & "/upgrade.ini", "", "", False, 50000, True)
         Catch ex As Exception
             retrycount = retrycount + 1
             If retrycount > 21 Then
@@ -333,9 +333,9 @@ retry3:
         End Try
 
 
-        If IO.File.Exists(disDirFile & "\upgrade.ini") Then
+        If IO.File.Exists(disDirFile & "/upgrade.ini") Then
 
-            TextFieldParser2 = New TextFieldParser(disDirFile & "\upgrade.ini", System.Text.Encoding.GetEncoding("Shift_JIS"))
+            TextFieldParser2 = New TextFieldParser(disDirFile & "/upgrade.ini", System.Text.Encoding.GetEncoding("Shift_JIS"))
             TextFieldParser2.TextFieldType = FieldType.Delimited
             TextFieldParser2.SetDelimiters(",")
             currentRow1 = TextFieldParser2.ReadFields()

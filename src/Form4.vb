@@ -482,7 +482,7 @@ Public Class Form4
         '設定漏れカウント初期化
         GOKEI1 = 0
 
-        MojiB = "C:\Zalrivik_Album\ordercount.csv"
+        MojiB = "C:/Zalrivik_Album/ordercount.csv"
 
         '出稿データ確認
         If chosuu = 0 Then
@@ -827,7 +827,7 @@ Public Class Form4
 
         gazoIN = "TRUE,発注待機"
 
-        System1 = "C:\Zalrivik_Album\注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        System1 = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
         If watashi1 = 1 Then
             rireki1(1) = "注文エラー"
             Button1.Text = "注文エラー"
@@ -914,7 +914,7 @@ Public Class Form4
             ginkou2 = ginkou2 & i.ToString & ei1 & "," & DataGridView2(2, i).Value & vbCrLf
         Next
 
-        System1 = "C:\Zalrivik_Album\image_info.csv"
+        System1 = "C:/Zalrivik_Album/image_info.csv"
         ginkou3 = New System.IO.StreamWriter(System1, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
         ginkou3.Write(ginkou2)
         ginkou3.Close()
@@ -939,7 +939,7 @@ Public Class Form4
 
 
         csvname = serverftp2 & user_pass & "/" & OrderCount.ToString("0000") & "_order_info.csv"
-        System3 = "C:\Zalrivik_Album\order_info.csv"
+        System3 = "C:/Zalrivik_Album/order_info.csv"
 
         sw1 = New System.IO.StreamWriter(System3, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
         sw1.WriteLine("OP2")
@@ -970,7 +970,7 @@ Public Class Form4
         SW2.WriteLine(csvname)
         '終了ファイル
         csvname = serverftp2 & user_pass & "/" & OrderCount.ToString("0000") & "_END.txt"
-        System3 = "C:\Zalrivik_Album\END.txt"
+        System3 = "C:/Zalrivik_Album/END.txt"
         uploadMain(System3, csvname)  '発注CSV
         SW2.WriteLine(csvname)
         SW2.Close()
@@ -1051,7 +1051,7 @@ Public Class Form4
 
         gazoIN = "発注"
 
-        System1 = "C:\Zalrivik_Album\注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        System1 = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
         If watashi1 = 1 Then
             rireki1(1) = "注文エラー"
             Button1.Text = "注文エラー"

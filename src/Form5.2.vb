@@ -22,7 +22,7 @@ Partial Public Class Form5
     ''' Drop handler shared by the four slot buttons and grids. It adds image files to the slot's
     ''' grid and may set the customer name from the folder.
     ''' </summary>
-    Private Sub Button1_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs)
+    Private Sub Button1_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles Button101.DragDrop, Button201.DragDrop, Button301.DragDrop, Button401.DragDrop, DataGridView1.DragDrop, DataGridView21.DragDrop, DataGridView31.DragDrop, DataGridView41.DragDrop
         Dim VButton(3) As Button
         VButton(0) = Button101
         VButton(1) = Button201
@@ -196,7 +196,7 @@ Partial Public Class Form5
     ''' File picker for a slot. Unlike a drop, it does not touch the customer name. The filter shows
     ''' all files, so the extension check below decides what is added.
     ''' </summary>
-    Private Sub Button101_Click(sender As Object, e As EventArgs)
+    Private Sub Button101_Click(sender As Object, e As EventArgs) Handles Button101.Click, Button201.Click, Button301.Click, Button401.Click
         Dim VButton(3) As Button
         VButton(0) = Button101
         VButton(1) = Button201
@@ -288,7 +288,7 @@ Partial Public Class Form5
     ''' Submit: checks the name, notes and each slot, fetches the order counter, uploads, then saves
     ''' settings and clears the form.
     ''' </summary>
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Label4.Visible = False
         ' Button7 stays disabled while the submit runs. Every exit path turns it back on.
         Button7.Enabled = False
@@ -344,7 +344,7 @@ Partial Public Class Form5
         VField(3) = DataGridView41.Rows.Count
 
         Dim VSum As Integer = 0
-        Dim VArband5 As String = "C:" & "\" & "Zalrivik_Album" & "\" & "ordercount.csv"
+        Dim VArband5 As String = "C:" & "/" & "Zalrivik_Album" & "/" & "ordercount.csv"
         If RichTextBox1.Text = "" Then
             RichTextBox1.BackColor = System.Drawing.Color.Yellow
             Dim bkp1 As DialogResult = System.Windows.Forms.MessageBox.Show("備考に記載がありません。" & vbCrLf &

@@ -122,7 +122,7 @@ Partial Public Class Form5
         R4 = R4.Replace(ControlChars.Cr + ControlChars.Lf, "#crlf#")
         rireki1(20) = R4
         rirekih = "TRUE,発注待機"
-        Dim riki1 As String = "C:\Zalrivik_Album\注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        Dim riki1 As String = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
         If watashi1 = 1 Then rireki1(1) = "注文エラー" : Button101.Text = "注文エラー" : MsgBox("注文エラー")
         Dim j1 As Integer
         For j1 = 0 To 24
@@ -177,7 +177,7 @@ Partial Public Class Form5
                 Button(i).Text = "アップロード終了"
             End If
         Next
-        Dim ImagePATH3 As String = "C:\Zalrivik_Album\image_info.csv"
+        Dim ImagePATH3 As String = "C:/Zalrivik_Album/image_info.csv"
         Dim sw As StreamWriter = New StreamWriter(ImagePATH3, False, Encoding.GetEncoding("Shift_JIS"))
         sw.Write(ImagePATH5)
         sw.Close()
@@ -192,7 +192,7 @@ Partial Public Class Form5
         R3 = R3.Replace(ControlChars.Cr + ControlChars.Lf, "#crlf#")
 
         ImagePATH1 = serverftp2 & ID_PW & "/" & OrderCount.ToString("0000") & "_order_info.csv"
-        ImagePATH3 = "C:\Zalrivik_Album\order_info.csv"
+        ImagePATH3 = "C:/Zalrivik_Album/order_info.csv"
         Dim sw2 As StreamWriter = New StreamWriter(ImagePATH3, True, Encoding.GetEncoding("Shift_JIS"))
         sw2.WriteLine("OP3")
         sw2.WriteLine(TextBox1.Text)
@@ -217,7 +217,7 @@ Partial Public Class Form5
         Call uploadMain(ImagePATH3, ImagePATH1)
         sw1.WriteLine(ImagePATH1)
         ImagePATH1 = serverftp2 & ID_PW & "/" & OrderCount.ToString("0000") & "_END.txt"
-        ImagePATH3 = "C:\Zalrivik_Album\END.txt"
+        ImagePATH3 = "C:/Zalrivik_Album/END.txt"
         Call uploadMain(ImagePATH3, ImagePATH1)
         sw1.WriteLine(ImagePATH1)
         sw1.Close()
@@ -292,7 +292,7 @@ Partial Public Class Form5
         R3 = R3.Replace(ControlChars.Cr + ControlChars.Lf, " ")
         rireki1(20) = R3
         Dim rirekih As String = "発注"
-        Dim riki1 As String = "C:\Zalrivik_Album\注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        Dim riki1 As String = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
 
         If watashi1 = 1 Then rireki1(1) = "注文エラー" : Button101.Text = "注文エラー" : MsgBox("注文エラー")
         Dim j1 As Integer
@@ -334,7 +334,7 @@ Partial Public Class Form5
         parser.Dispose()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         TextBox1.Text = "※必ずご記入ください"
         Dim a As Integer
         Dim comb() As ComboBox = {ComboBox1, ComboBox1, ComboBox3, ComboBox4, ComboBox4, ComboBox6, ComboBox7, ComboBox7, ComboBox9, ComboBox10, ComboBox10, ComboBox12}
@@ -368,42 +368,42 @@ Partial Public Class Form5
         Button2.PerformClick()
         Me.Close()
     End Sub
-    Private Sub Button8_Click(sender As Object, e As EventArgs)
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         RichTextBox1.Text = Button8.Text
     End Sub
 
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         With DataGridView1
             .Rows.Clear()
         End With
         Button101.BackgroundImage = Nothing
         Label10.Text = "コマ数：0"
     End Sub
-    Private Sub Button12_Click(sender As Object, e As EventArgs)
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         With DataGridView21
             .Rows.Clear()
         End With
         Button201.BackgroundImage = Nothing
         Label11.Text = "コマ数：0"
     End Sub
-    Private Sub Button13_Click(sender As Object, e As EventArgs)
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         With DataGridView31
             .Rows.Clear()
         End With
         Button301.BackgroundImage = Nothing
         Label12.Text = "コマ数：0"
     End Sub
-    Private Sub Button14_Click(sender As Object, e As EventArgs)
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         With DataGridView41
             .Rows.Clear()
         End With
         Button401.BackgroundImage = Nothing
         Label13.Text = "コマ数：0"
     End Sub
-    Private Sub RichTextBox1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub RichTextBox1_TextChanged(sender As Object, e As EventArgs) Handles RichTextBox1.TextChanged
         If RichTextBox1.Text <> "" Then RichTextBox1.BackColor = Color.White
     End Sub
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox4.SelectedIndexChanged, ComboBox7.SelectedIndexChanged, ComboBox10.SelectedIndexChanged
         Dim g As Integer = 0
         If sender.Equals(ComboBox1) Then
             g = 0
@@ -447,7 +447,7 @@ Partial Public Class Form5
         End If
         Call EnableC()
     End Sub
-    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox3.SelectedIndexChanged, ComboBox6.SelectedIndexChanged, ComboBox9.SelectedIndexChanged, ComboBox12.SelectedIndexChanged
         Dim g As Integer = 0
         If sender.Equals(ComboBox3) Then
             g = 0
@@ -477,7 +477,7 @@ Partial Public Class Form5
         Dialog2.TopLevel = True
         Dialog2.ShowDialog()
     End Sub
-    Private Sub TextBox1_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub TextBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles TextBox1.MouseDown
         If TextBox1.Text = "※必ずご記入ください" Then
             TextBox1.Text = " "
             Application.DoEvents()
@@ -491,7 +491,7 @@ Partial Public Class Form5
         DataGridView1.Enabled = boo
         Panel2.Enabled = boo
     End Sub
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         If TextBox1.Text <> "※必ずご記入ください" Then TextBox1.BackColor = Color.White
     End Sub
 End Class

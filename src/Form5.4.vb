@@ -11,7 +11,7 @@ Partial Public Class Form5
     ''' Ties row Num's quantity to the next row. ComB and ComC hold the album and colour boxes of
     ''' rows 2 to 4, so index Num there means row Num+1.
     ''' </summary>
-    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged, NumericUpDown2.ValueChanged, NumericUpDown3.ValueChanged
         Dim ComB() As ComboBox = {ComboBox4, ComboBox7, ComboBox10}
         Dim ComC() As ComboBox = {ComboBox6, ComboBox9, ComboBox12}
 
@@ -237,7 +237,7 @@ Partial Public Class Form5
     ''' Copies the selection of the row above into this box when it is pressed. Index -1 there
     ''' clears this box's selection.
     ''' </summary>
-    Private Sub ComboBox4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ComboBox4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox4.MouseDown, ComboBox7.MouseDown, ComboBox10.MouseDown
         Dim ComA() As ComboBox = {ComboBox1, ComboBox4, ComboBox7, ComboBox10}
         Dim Num As Integer = 0
         If sender.Equals(ComboBox4) Then

@@ -165,7 +165,7 @@ Partial Public Class Form5
         Next
     End Sub
     Private Sub Button1_DragEnter(ByVal sender As Object, _
-        ByVal e As System.Windows.Forms.DragEventArgs)
+        ByVal e As System.Windows.Forms.DragEventArgs) Handles Button101.DragEnter, Button201.DragEnter, Button301.DragEnter, Button401.DragEnter, DataGridView1.DragEnter, DataGridView21.DragEnter, DataGridView31.DragEnter, DataGridView41.DragEnter
 
         ' Only file drops are accepted. Any other data shows the no-drop cursor.
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then

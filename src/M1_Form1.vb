@@ -35,13 +35,13 @@ Public Class M1_Form1
 
     Private Sub listup()
         'outfilelist2を表示に反映
-        Dim path1 As String = "c:\zalrivik_album\infomation"
+        Dim path1 As String = "C:/Zalrivik_Album/infomation"
 
         'フォルダがない場合は作成 
         If System.IO.Directory.Exists(path1) = False Then
             System.IO.Directory.CreateDirectory(path1)
         End If
-        Dim path1a As String = path1 & "\outfilelist2.csv"
+        Dim path1a As String = path1 & "/outfilelist2.csv"
         If IO.File.Exists(path1a) = False Then
             Exit Sub
         End If
@@ -121,7 +121,7 @@ Public Class M1_Form1
             Dim line1() As String
             Dim ss, str1 As String
             ss = ""
-            Dim path1 As String = "c:\zalrivik_album\infomation"
+            Dim path1 As String = "C:/Zalrivik_Album/infomation"
             'フォルダがない場合は作成 
             If System.IO.Directory.Exists(path1) = False Then
                 System.IO.Directory.CreateDirectory(path1)
@@ -144,7 +144,7 @@ Public Class M1_Form1
             Dim wClient As New System.Net.WebClient()
 
 
-            path1a = path1 & "\outfilelist2.csv"
+            path1a = path1 & "/outfilelist2.csv"
 
             Dim dicFavShortName As New Dictionary(Of String, String)
 
@@ -166,7 +166,7 @@ Public Class M1_Form1
             End If
 
 
-            path1a = path1 & "\outfilelist.csv"
+            path1a = path1 & "/outfilelist.csv"
 
             str2 = "./"
             Dim retBytes As Byte()
@@ -248,7 +248,7 @@ Public Class M1_Form1
             count1 = 0
             count2 = 0
 
-            path1a = path1 & "\outfilelist2.csv"
+            path1a = path1 & "/outfilelist2.csv"
 
             sw1 = New IO.StreamWriter(path1a, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
 
@@ -292,7 +292,7 @@ Public Class M1_Form1
 
         Dim count1 As Integer
         count1 = 0
-        Dim path1 As String = "C:\Zalrivik_Album\infomation.txt"
+        Dim path1 As String = "C:/Zalrivik_Album/infomation.txt"
 
         '残りの秒数を取得
         count1 = endtime.Subtract(Now).TotalSeconds
@@ -329,7 +329,7 @@ Public Class M1_Form1
         Dim str1 As String
         str1 = ""
         With DataGridView1
-            Dim path1 As String = "c:\zalrivik_album\infomation"
+            Dim path1 As String = "C:/Zalrivik_Album/infomation"
             Dim j As Integer
             j = .Rows.Count - 1
             Dim i As Integer
@@ -339,12 +339,12 @@ Public Class M1_Form1
             count2 = 0
             Dim sw1 As IO.StreamWriter
             Dim path1a As String
-            path1a = path1 & "\outfilelist2.csv"
+            path1a = path1 & "/outfilelist2.csv"
             count1 = 0
             count2 = 0
 
             Dim sw2 As IO.StreamWriter
-            Dim path2a As String = path1 & "\outfilelist2.csv"
+            Dim path2a As String = path1 & "/outfilelist2.csv"
 
             'フォルダがない場合は作成 
             If System.IO.Directory.Exists(path1) = False Then
@@ -397,14 +397,14 @@ Public Class M1_Form1
 
                 M1_Dialog1.Text = .Item(1, intRow).Value
                 M1_Dialog1.RichTextBox1.Text = ""
-                str1 = "c:\zalrivik_album\infomation\" & path1
+                str1 = "C:/Zalrivik_Album/infomation/" & path1
 
                 Dim str2, str3 As String
 
                 str2 = LoginID + "_" + LoginPW
                 str3 = serverftp2 & "info/" & str2 & "/" & path1
 
-                If Not IsInsideFolder("c:\zalrivik_album\infomation", str1) Then
+                If Not IsInsideFolder("C:/Zalrivik_Album/infomation", str1) Then
                     MsgBox("予期せぬエラーが発生しました。")
 
                     Exit Sub

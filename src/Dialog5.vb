@@ -1,0 +1,22 @@
+''' <summary>
+''' Colour and count of one item of an order, opened by Dialog2 on an item cell. The caller fills
+''' Label1, ComboBox1 and NumericUpDown1 before ShowDialog and reads them back on OK.
+''' </summary>
+Public Class Dialog5
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        ' With a colour list but none chosen, OK would write an empty colour into the order.
+        If ComboBox1.Items.Count > 0 AndAlso ComboBox1.SelectedIndex = -1 Then
+            MsgBox("色を選択してください。")
+            Exit Sub
+        End If
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+End Class
