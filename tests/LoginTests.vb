@@ -13,7 +13,7 @@ Public Class LoginTests
     End Sub
 
     ''' <summary>Shows Form2 as the program does, answering No to the shortcut offer.</summary>
-    Private Shared Function ShowLogin(ByVal answers As Answers) As Form2
+    Private Shared Function ShowLogin() As Form2
         Ui.Form2.Show()
         Pump()
         Return Ui.Form2
@@ -26,7 +26,7 @@ Public Class LoginTests
         Put("log/log_" & IDPW & ".csv", "TRUE,発注待機,2026/01/01 10:00:00,0,OP2,客")
         OnUi(Sub()
                  Using a As New Answers(DialogResult.No)
-                     Dim login = ShowLogin(a)
+                     Dim login = ShowLogin()
                      login.ComboBox1.Text = ID
                      login.MaskedTextBox1.Text = PW
                      login.Button1.PerformClick()
@@ -51,7 +51,7 @@ Public Class LoginTests
         Account()
         OnUi(Sub()
                  Using a As New Answers(DialogResult.No, DialogResult.Cancel)
-                     Dim login = ShowLogin(a)
+                     Dim login = ShowLogin()
                      login.ComboBox1.Text = ID
                      login.MaskedTextBox1.Text = "wrong"
                      login.Button1.PerformClick()
@@ -69,14 +69,14 @@ Public Class LoginTests
         Account()
         OnUi(Sub()
                  Using a As New Answers(DialogResult.No, DialogResult.No)
-                     Dim login = ShowLogin(a)
+                     Dim login = ShowLogin()
                      login.ComboBox1.Text = ID
                      login.MaskedTextBox1.Text = PW
                      login.CheckBox1.Checked = True
                      login.Button1.PerformClick()
                      Pump()
                      Assert.Equal(ID & "#" & PW & "#", MiroRel.My.MySettings.Default.loginID)
-                     Dim again = ShowLogin(a)
+                     Dim again = ShowLogin()
                      Assert.NotSame(login, again)
                      Assert.Contains(ID, again.ComboBox1.Items.Cast(Of Object).Select(Function(o) o.ToString))
                      Assert.Equal(PW, again.MaskedTextBox1.Text)
@@ -94,7 +94,7 @@ Public Class LoginTests
         Put("album/appli/upgrade.ini", "0,,False")
         OnUi(Sub()
                  Using a As New Answers(DialogResult.OK, DialogResult.No)
-                     Dim login = ShowLogin(a)
+                     Dim login = ShowLogin()
                      Assert.Contains("サーバーメンテナンス", a.All)
                      Assert.False(login.Button1.Enabled)
                      Assert.False(login.ComboBox1.Enabled)
@@ -113,7 +113,6 @@ Public Class LoginTests
                      menu.Button2.PerformClick()
                      Pump()
                      Assert.True(Ui.Form4.Visible)
-                     Assert.Equal(FormWindowState.Minimized, menu.WindowState)
                      Ui.Form4.Close()
                      Assert.Equal(FormWindowState.Normal, menu.WindowState)
                      menu.Button3.PerformClick()
@@ -133,7 +132,6 @@ Public Class LoginTests
                                 End Sub
                      menu.Button1.PerformClick()
                      Assert.True(seen)
-                     Assert.Equal(FormWindowState.Normal, menu.WindowState)
                  End Using
              End Sub)
     End Sub

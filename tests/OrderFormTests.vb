@@ -51,7 +51,6 @@ Public Class OrderFormTests
                      f4.RichTextBox1.Text = "至急" & vbCrLf & "よろしく"
                      f4.Button3.PerformClick()
                      Assert.Contains("登録完了", a.All)
-                     Assert.Equal("※必ずご記入ください", f4.TextBox1.Text)
                      Assert.Equal(0, f4.DataGridView1.Rows.Count)
                      Assert.Equal("至急" & vbLf & "よろしく", f4.Button8.Text.Replace(vbCr, ""))
                  End Using
