@@ -10,6 +10,8 @@ server=$!
 trap 'kill $server' EXIT
 sleep 1
 cd "$here/run"
+# The login offers a desktop shortcut; Mono takes the desktop folder from XDG_DESKTOP_DIR.
+export XDG_DESKTOP_DIR="$here/run/Desktop" && mkdir -p "$XDG_DESKTOP_DIR"
 if [ -n "${DISPLAY:-}" ]; then
   mono "$here/src/bin/Debug/net48/MiroRel.exe"
 else

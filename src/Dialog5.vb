@@ -5,11 +5,6 @@
 Public Class Dialog5
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        ' With a colour list but none chosen, OK would write an empty colour into the order.
-        If ComboBox1.Items.Count > 0 AndAlso ComboBox1.SelectedIndex = -1 Then
-            MsgBox("色を選択してください。")
-            Exit Sub
-        End If
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -32,17 +32,9 @@ Public Class M1_Dialog1
     ''' buttons on or off at the ends of the list.
     ''' </summary>
     Private Sub Hyouji(ByVal i As Integer)
-        If Messg Is Nothing OrElse i < 0 OrElse i > UBound(Messg) Then
-            Exit Sub
-        End If
-        Try
-            Dim sr As New IO.StreamReader(Messg(i), System.Text.Encoding.GetEncoding("Shift_JIS"))
-            RichTextBox1.Text = vbNewLine & sr.ReadToEnd()
-            sr.Close()
-        Catch ex As Exception
-            MsgBox("ファイルを読み込めませんでした。")
-            Exit Sub
-        End Try
+        Dim sr As New IO.StreamReader(Messg(i), System.Text.Encoding.GetEncoding("Shift_JIS"))
+        RichTextBox1.Text = vbNewLine & sr.ReadToEnd()
+        sr.Close()
         Ichi = i
         Button1.Enabled = (Ichi > 0)
         Button2.Enabled = (Ichi < UBound(Messg))

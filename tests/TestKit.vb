@@ -43,12 +43,8 @@ Friend Module TestKit
             l.Stop()
             serverRoot = Path.Combine(Path.GetTempPath(), "mirorel-data-" & port)
             Directory.CreateDirectory(serverRoot)
-            Dim entry = Reflection.Assembly.Load("LabServer").EntryPoint
-            Dim t As New Thread(Sub() entry.Invoke(Nothing, New Object() {New String() {port.ToString, serverRoot}}))
-            t.IsBackground = True
-            t.Start()
+            LabServer.Program.Start(port, serverRoot)
             serverUrl = "http://127.0.0.1:" & port & "/"
-            Thread.Sleep(500)
         End If
         For Each d In Directory.GetDirectories(serverRoot)
             Directory.Delete(d, True)
