@@ -4,8 +4,8 @@
 Public Class Dialog4
 
     ' A dialog closed after ShowDialog is kept and shown again, so the fields are read on every
-    ' showing, not only on the first Load.
-    Private Sub Dialog4_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load, MyBase.VisibleChanged
+    ' showing, the first included.
+    Private Sub Dialog4_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         Label6.Text = Userbango1
         Label7.Text = Username1
         Label8.Text = Usertanto1

@@ -31,10 +31,6 @@ Public Class HistoryTests
         Return Ui.Dialog2
     End Function
 
-    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal col As Integer, ByVal row As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(col, row)})
-    End Sub
-
     Private Shared Function Row(ByVal d As Dialog2, ByVal no As String) As DataGridViewRow
         Return d.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(3).Value) = no)
     End Function

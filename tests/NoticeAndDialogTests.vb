@@ -27,7 +27,7 @@ Public Class NoticeAndDialogTests
                                     End If
                                 End Sub
                      Dim row = m.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "年末のご案内").Index
-                     GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.DataGridView1, New Object() {New DataGridViewCellEventArgs(1, row)})
+                     ClickCell(m.DataGridView1, 1, row)
                      Assert.Equal("既読", marks()("年末のご案内"))
                      m.Close()
                      Dim again = Ui.M1_Form1

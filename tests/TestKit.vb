@@ -148,6 +148,11 @@ Friend Module TestKit
         If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
+    ''' <summary>Clicks a grid cell, as the mouse does.</summary>
+    Friend Sub ClickCell(ByVal grid As DataGridView, ByVal col As Integer, ByVal row As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(col, row)})
+    End Sub
+
     Friend Sub Pump(Optional ByVal times As Integer = 5)
         For i = 1 To times
             Application.DoEvents()
