@@ -336,7 +336,7 @@ Partial Public Class Dialog2
             ' The text after No. is the key looked up in Deleteyo.
             If mytk.Length = 4 AndAlso Mid(mytk(1), 1, 3) = "No." Then
                 bango = mytk(1).Replace("No.", "")
-                If mytk(2) & "_" & mytk(3) = id1 AndAlso Deleteyo.ContainsKey(bango) = False Then
+                If mytk(2) & "_" & mytk(3) = id1 & ".txt" AndAlso Deleteyo.ContainsKey(bango) = False Then
 
                     Try
                         My.Computer.FileSystem.DeleteFile(fullpath)

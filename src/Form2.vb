@@ -518,8 +518,8 @@ retry3:
         '作成
         link.Save()
 
-        'COMオブジェクトの解放
-        System.Runtime.InteropServices.Marshal.FinalReleaseComObject(link)
-        System.Runtime.InteropServices.Marshal.FinalReleaseComObject(shell)
+        'COMオブジェクトの解放（COMでないものはガベージコレクタに任せる）
+        If System.Runtime.InteropServices.Marshal.IsComObject(link) Then System.Runtime.InteropServices.Marshal.FinalReleaseComObject(link)
+        If System.Runtime.InteropServices.Marshal.IsComObject(shell) Then System.Runtime.InteropServices.Marshal.FinalReleaseComObject(shell)
     End Sub
 End Class

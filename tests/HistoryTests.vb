@@ -223,6 +223,9 @@ Public Class HistoryTests
         Local(Line("発注済", "2026/01/01 10:00:01", "12", "a"))
         File.WriteAllText(LocalPath("log/" & IDPW & "_0012_log.txt"), "kept")
         File.WriteAllText(LocalPath("log/" & IDPW & "_0077_log.txt"), "gone")
+        File.WriteAllText(LocalPath("infomation/Order_No.0012_" & IDPW & ".txt"), "kept")
+        File.WriteAllText(LocalPath("infomation/Order_No.0077_" & IDPW & ".txt"), "gone")
+        File.WriteAllText(LocalPath("infomation/Order_No.0077_x02_pw.txt"), "another login")
         OnUi(Sub()
                  Using a As New Answers()
                      Dim d = Open2()
@@ -233,5 +236,8 @@ Public Class HistoryTests
              End Sub)
         Assert.True(File.Exists(LocalPath("log/" & IDPW & "_0012_log.txt")))
         Assert.False(File.Exists(LocalPath("log/" & IDPW & "_0077_log.txt")))
+        Assert.True(File.Exists(LocalPath("infomation/Order_No.0012_" & IDPW & ".txt")))
+        Assert.False(File.Exists(LocalPath("infomation/Order_No.0077_" & IDPW & ".txt")))
+        Assert.True(File.Exists(LocalPath("infomation/Order_No.0077_x02_pw.txt")))
     End Sub
 End Class

@@ -106,21 +106,21 @@ Public Class NoticeAndDialogTests
     <Fact>
     Public Sub TheLoginMakesTheDesktopShortcutOnceAsked()
         Fresh()
+        LoginTests.Account()
         Dim link = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "Zalrivik_Album.lnk")
-        Dim asked As New List(Of String)
-        ' Mono refuses Marshal.FinalReleaseComObject for the stand-in once the shortcut is saved
-        ' (see stubs/IWshRuntimeLibrary), and the login's Load ends there.
-        Dim refused = Assert.ThrowsAny(Of Exception)(
-            Sub() OnUi(Sub()
-                           Using a As New Answers(DialogResult.Yes)
-                               Ui.Form2.Show()
-                               Pump()
-                               asked.AddRange(a.Texts)
-                           End Using
-                       End Sub))
-        Assert.Contains("Value must be a Com object", refused.Message)
-        Assert.Equal({"ショートカットをデスクトップに作成しますか？"}, asked.ToArray())
-        Assert.True(File.Exists(link))
+        OnUi(Sub()
+                 Using a As New Answers(DialogResult.Yes)
+                     Ui.Form2.Show()
+                     Pump()
+                     Assert.Equal({"ショートカットをデスクトップに作成しますか？"}, a.Texts.ToArray())
+                     Assert.True(File.Exists(link))
+                     Ui.Form2.ComboBox1.Text = ID
+                     Ui.Form2.MaskedTextBox1.Text = PW
+                     Ui.Form2.Button1.PerformClick()
+                     Pump()
+                     Assert.True(Ui.Form1.Visible)
+                 End Using
+             End Sub)
         OnUi(Sub()
                  Using a As New Answers()
                      Ui.Form2.Show()
