@@ -8,30 +8,27 @@ Public Class Form1
     ''' Form4_FormClosed restores it.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        If Form4.Visible Then
-            Form4.WindowState = FormWindowState.Normal
-            Form4.Activate()
-            Exit Sub
-        End If
-        Button2.Text = "お待ちください"
-        Me.Cursor = Cursors.WaitCursor
-        Application.DoEvents()
-        Form4.Show()
+        OpenOrderForm(Form4, Button2)
     End Sub
 
     ''' <summary>
     ''' Multi-album order, the same way as Button2 with Form5.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If Form5.Visible Then
-            Form5.WindowState = FormWindowState.Normal
-            Form5.Activate()
+        OpenOrderForm(Form5, Button3)
+    End Sub
+
+    ' Brings the order form forward when it is open; else shows it, the button saying to wait.
+    Private Sub OpenOrderForm(ByVal orderForm As Form, ByVal button As Button)
+        If orderForm.Visible Then
+            orderForm.WindowState = FormWindowState.Normal
+            orderForm.Activate()
             Exit Sub
         End If
-        Button3.Text = "お待ちください"
+        button.Text = "お待ちください"
         Me.Cursor = Cursors.WaitCursor
         Application.DoEvents()
-        Form5.Show()
+        orderForm.Show()
     End Sub
 
     ''' <summary>

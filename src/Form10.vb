@@ -1,13 +1,7 @@
 ''' <summary>
-''' Wait window, shown with Show and closed with Close while Dialog2 loads.
+''' Wait window, shown with Show and closed with Close while Dialog2 loads: the same window as
+''' Form8, as a default instance of its own.
 ''' </summary>
 Public Class Form10
-
-    ' Paints the label at once: the caller keeps the UI thread busy right after Show, so the
-    ' message loop would not paint it before the work is done.
-    Private Sub Form10_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Me.Visible Then
-            Me.Refresh()
-        End If
-    End Sub
+    Inherits Form8
 End Class

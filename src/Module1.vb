@@ -51,19 +51,7 @@ Module Module1
     ''' Uploads a local file to the url, up to 10 tries. A final failure leaves Fwatashi = 1.
     ''' </summary>
     Public Sub uploadMain(ByVal localFile As String, ByVal url As String)
-        Dim count1 As Integer = 0
-        Do
-            Try
-                My.Computer.Network.UploadFile(localFile, url, serverftp3, serverftp4, False, 10000)
-                Exit Do
-            Catch ex As Exception
-                count1 = count1 + 1
-                If count1 >= 10 Then
-                    Fwatashi = 1
-                    Exit Do
-                End If
-            End Try
-        Loop
+        TenTries(Sub() My.Computer.Network.UploadFile(localFile, url, serverftp3, serverftp4, False, 10000))
     End Sub
 
     ''' <summary>
@@ -71,18 +59,18 @@ Module Module1
     ''' Fwatashi = 1.
     ''' </summary>
     Public Sub downloadMain(ByVal url As String, ByVal localFile As String)
-        Dim count1 As Integer = 0
-        Do
+        TenTries(Sub() My.Computer.Network.DownloadFile(url, localFile, serverftp3, serverftp4, False, 10000, True))
+    End Sub
+
+    ' Runs the transfer until it succeeds, at most 10 times; when all fail, Fwatashi = 1.
+    Private Sub TenTries(ByVal transfer As Action)
+        For count1 As Integer = 1 To 10
             Try
-                My.Computer.Network.DownloadFile(url, localFile, serverftp3, serverftp4, False, 10000, True)
-                Exit Do
+                transfer()
+                Exit Sub
             Catch ex As Exception
-                count1 = count1 + 1
-                If count1 >= 10 Then
-                    Fwatashi = 1
-                    Exit Do
-                End If
             End Try
-        Loop
+        Next
+        Fwatashi = 1
     End Sub
 End Module
