@@ -48,6 +48,7 @@ Partial Public Class Dialog2
                 arr = wc.UploadValues(ngurl, dlg)
             Catch ex As Exception
                 .AppendText(vbCrLf + "注文番号データダウンロード不良：" + Now.ToString("HH/mm/ss"))
+                wc.Dispose()
                 GoTo SK1
             End Try
             wc.Dispose()
@@ -137,9 +138,9 @@ Partial Public Class Dialog2
         pcount = 0
 
         For i = 0 To ii
-            If DataGridView1(0, i).Value = True And DataGridView1(1, i).Value = "発注待機" _
+            If DataGridView1(0, i).Value = True And (DataGridView1(1, i).Value = "発注待機" _
                 Or DataGridView1(1, i).Value = "再注文" _
-                Or DataGridView1(1, i).Value = "送信中" Then
+                Or DataGridView1(1, i).Value = "送信中") Then
                 pcount += 1
             End If
         Next
@@ -156,9 +157,9 @@ Partial Public Class Dialog2
         Dim aa As Integer
 
         For i = 0 To ii
-            If DataGridView1(0, i).Value = True And DataGridView1(1, i).Value = "発注待機" _
+            If DataGridView1(0, i).Value = True And (DataGridView1(1, i).Value = "発注待機" _
                 Or DataGridView1(1, i).Value = "再注文" _
-                Or DataGridView1(1, i).Value = "送信中" Then
+                Or DataGridView1(1, i).Value = "送信中") Then
 
                 w6 = folderPath + "/" + OrderCount.ToString
                 sw = New StreamWriter(w6, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -222,9 +223,9 @@ Partial Public Class Dialog2
         Dim w13 As String = ""
 
         For i = 0 To ii
-            If DataGridView1(0, i).Value = True And DataGridView1(1, i).Value = "発注待機" _
+            If DataGridView1(0, i).Value = True And (DataGridView1(1, i).Value = "発注待機" _
                 Or DataGridView1(1, i).Value = "再注文" _
-                Or DataGridView1(1, i).Value = "送信中" Then
+                Or DataGridView1(1, i).Value = "送信中") Then
                 DataGridView1(1, i).Value = "送信中"
                 DataGridView1(1, i).Style.BackColor = Color.YellowGreen
                 w12 = Mailheader1.Replace("####", Username1)

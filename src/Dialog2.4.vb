@@ -393,11 +393,12 @@ Partial Public Class Dialog2
         Do Until parser.EndOfData = True
             Application.DoEvents()
 
-            ' A cancel leaves the parser open and returns with watashi1 = 1, which CellClick
-            ' treats as a stop.
+            ' A cancel closes the parser and returns with watashi1 = 1, which CellClick treats as a
+            ' stop.
             If CancelBoo = True Then
 
                 watashi1 = 1
+                parser.Dispose()
                 Exit Sub
             End If
 
@@ -425,18 +426,18 @@ Partial Public Class Dialog2
                     If OdNo = Yakaruguwa(1).Replace("No.", "") Then
                         TRI = Yakaruguwa(2).Replace(".txt", "")
 
+                        errcheck = 0
                         Do While True
                             Try
                                 My.Computer.Network.DownloadFile(susumu, "" & fname & "/" & TRI & "_" & Yakaruguwa(1) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                             Catch ex As Exception
-                                ' errcheck is not reset between files in this call, so at most 10
-                                ' retries are spent across all detail files together. A file that
-                                ' still fails is skipped without any message and is simply absent
-                                ' from the folder.
+                                ' Each detail file gets 10 retries. A file that still fails sets
+                                ' watashi1 = 1, and the failure is shown once the listing is read.
                                 errcheck = errcheck + 1
                                 If errcheck < 11 Then
                                     Continue Do
                                 End If
+                                watashi1 = 1
                             End Try
                             Exit Do
                         Loop
@@ -447,6 +448,7 @@ Partial Public Class Dialog2
                     DNmeisaiA = Yakaruguwa(1).Split(" ")
                     If OdNo = DNmeisaiA(0).Replace("No.", "") Then
                         TRI = DNmeisaiA(1).Replace(".txt", "")
+                        errcheck = 0
                         Do While True
                             Try
                                 My.Computer.Network.DownloadFile(susumu, "" & fname & "/" & TRI & "_" & DNmeisaiA(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
@@ -456,6 +458,7 @@ Partial Public Class Dialog2
                                 If errcheck < 11 Then
                                     Continue Do
                                 End If
+                                watashi1 = 1
                             End Try
                             Exit Do
                         Loop
@@ -467,12 +470,14 @@ Partial Public Class Dialog2
 
             If CancelBoo = True Then
                 watashi1 = 1
+                parser.Dispose()
                 Exit Sub
             End If
         Loop
 
 
         parser.Dispose()
+        If watashi1 = 1 Then MsgBox("予期せぬエラーが発生しました。")
         errcheck = 0
         loopcount = 0
 

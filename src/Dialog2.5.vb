@@ -138,6 +138,7 @@ Partial Public Class Dialog2
                 Dim mes1 = MessageBox.Show("削除してもよろしいですか？", "削除", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If mes1 = vbNo Then
                     Timer1.Enabled = True
+                    timer_enable()
                     Exit Sub
                 End If
 

@@ -300,6 +300,7 @@ Partial Public Class Dialog2
                     For neko = 0 To hozonstr1 - 1
                         If neko < etype1 Then
                             checki = CBool(checkmod.Item(0, neko).Value)
+                            dtate3(0, neko) = checki
                             For ineko = 1 To 26
                                 dtate3(ineko, neko) = checkmod.Item(ineko, neko).Value
 
@@ -315,7 +316,7 @@ Partial Public Class Dialog2
                             If Deleteyo.ContainsKey(dtate3(3, nyanko)) = False Then
                                 Deleteyo.Add(dtate3(3, nyanko), LoginID & "_" & LoginPW)
                             End If
-                            checkmod.Rows.Add(checki, dtate3(1, nyanko), dtate3(2, nyanko), dtate3(3, nyanko), dtate3(4, nyanko), dtate3(5, nyanko), dtate3(6, nyanko), dtate3(7, nyanko), dtate3(8, nyanko), dtate3(9, nyanko), dtate3(10, nyanko), dtate3(11, nyanko), dtate3(12, nyanko), dtate3(13, nyanko), dtate3(14, nyanko), dtate3(15, nyanko), dtate3(16, nyanko), dtate3(17, nyanko), dtate3(18, nyanko), dtate3(19, nyanko), dtate3(20, nyanko), dtate3(21, nyanko), dtate3(22, nyanko), dtate3(23, nyanko), dtate3(24, nyanko), dtate3(25, nyanko), dtate3(26, nyanko))
+                            checkmod.Rows.Add(CBool(dtate3(0, nyanko)), dtate3(1, nyanko), dtate3(2, nyanko), dtate3(3, nyanko), dtate3(4, nyanko), dtate3(5, nyanko), dtate3(6, nyanko), dtate3(7, nyanko), dtate3(8, nyanko), dtate3(9, nyanko), dtate3(10, nyanko), dtate3(11, nyanko), dtate3(12, nyanko), dtate3(13, nyanko), dtate3(14, nyanko), dtate3(15, nyanko), dtate3(16, nyanko), dtate3(17, nyanko), dtate3(18, nyanko), dtate3(19, nyanko), dtate3(20, nyanko), dtate3(21, nyanko), dtate3(22, nyanko), dtate3(23, nyanko), dtate3(24, nyanko), dtate3(25, nyanko), dtate3(26, nyanko))
                         End If
                     Next
 

@@ -274,7 +274,8 @@ retry:
             End If
         End If
         up_check()
-
+        ' up_check closes the login when the update check cannot be read.
+        If IsDisposed Then Exit Sub
 
         If Not IO.File.Exists(System.Environment.GetFolderPath(System.Environment.SpecialFolder.DesktopDirectory) & "/Zalrivik_Album.lnk") Then
             Select Case MessageBox.Show("ショートカットをデスクトップに作成しますか？", "ショートカット作成", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -327,6 +328,7 @@ retry3:
                 MessageBox.Show(ex.Message & " CODE F201")
                 MessageBox.Show("作業を中止しました。もう一度最初からやり直してください。", "作業中止", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.Close()
+                Exit Sub
             Else
                 GoTo retry3
             End If

@@ -530,13 +530,12 @@ Public Class Form4
                 If Comboes2(juuzof1).Items.Count > 0 And _
                    Comboes2(juuzof1).Text = "色選択" Then
                     Comboes2(juuzof1).BackColor = Color.LightPink
-                    ' Each problem in slot j (0 to 3) adds (j + 1) * 10 ^ (3 - j). Slot A
+                    ' A slot j (0 to 3) with a problem adds (j + 1) * 10 ^ (3 - j) once. Slot A
                     ' therefore writes 1 into the thousands digit, B writes 2 into the hundreds, C
                     ' writes 3 into the tens and D writes 4 into the units. Example: a missing
                     ' colour in B and a zero count in D give 200 + 4 = 204.
                     GOKEI1 = GOKEI1 + (juuzof1 + 1) * 10 ^ (3 - juuzof1)
-                End If
-                If numdown1(juuzof1).Value = 0 Then
+                ElseIf numdown1(juuzof1).Value = 0 Then
                     numdown1(juuzof1).BackColor = Color.LightPink
                     GOKEI1 = GOKEI1 + (juuzof1 + 1) * 10 ^ (3 - juuzof1)
                 End If
@@ -1292,7 +1291,7 @@ error1:
 
     Private Sub TextBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBox1.MouseDown
         If TextBox1.Text = "※必ずご記入ください" Then
-            TextBox1.Text = " "
+            TextBox1.Text = ""
             Application.DoEvents()
         End If
     End Sub
@@ -1314,7 +1313,6 @@ error1:
 
         num = 0
         numd1 = New NumericUpDown() {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
-        numd1(num).BackColor = Color.White
 
         If sender.Equals(NumericUpDown1) Then
             num = 0
@@ -1325,6 +1323,7 @@ error1:
         If sender.Equals(NumericUpDown3) Then
             num = 2
         End If
+        numd1(num).BackColor = Color.White
 
         If numd1(num).Value > 0 Then
             GroupBoxes1(num).Enabled = True

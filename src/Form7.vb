@@ -18,6 +18,7 @@ Public Class Form7
         '表示開始行番号を初期化
         printingPosition = 0
         '印刷フォントを作成
+        If printFont IsNot Nothing Then printFont.Dispose()
         printFont = New Font("ＭＳ Ｐゴシック", 10)
 
         '印刷ページ設定のイベントに、印刷処理を追加
@@ -33,6 +34,8 @@ Public Class Form7
             'OKボタンがクリックされたとき、印字する
             pd.Print()
         End If
+        pdlg.Dispose()
+        pd.Dispose()
 
     End Sub
 

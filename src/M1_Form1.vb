@@ -148,7 +148,6 @@ Public Class M1_Form1
 
             Dim dicFavShortName As New Dictionary(Of String, String)
 
-            .Rows.Clear()
             If IO.File.Exists(path1a) = True Then
                 Dim objReader1 As New Microsoft.VisualBasic.FileIO.TextFieldParser(path1a, System.Text.Encoding.GetEncoding("Shift_JIS"))
                 objReader1.TextFieldType = FileIO.FieldType.Delimited
@@ -175,6 +174,7 @@ Public Class M1_Form1
             Try
                 retBytes = wClient.UploadValues(strPUpload, postData)
             Catch ex As Exception
+                wClient.Dispose()
                 MsgBox("予期せぬエラーが発生しました。")
                 Me.Close()
                 Exit Sub
@@ -218,6 +218,7 @@ Public Class M1_Form1
 
             str7 = ""
 
+            .Rows.Clear()
             Dim objReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(path1a, System.Text.Encoding.GetEncoding("Shift_JIS"))
             objReader2.TextFieldType = FileIO.FieldType.Delimited
             objReader2.SetDelimiters(",")
@@ -357,7 +358,6 @@ Public Class M1_Form1
                 If .Item(0, i).Value = "新規" Then
                     .Rows(i).DefaultCellStyle.BackColor = Color.LightPink
                     count2 = count2 + 1
-                    count1 = count1 + 1
                 ElseIf .Item(0, i).Value = "未読" Then
                     .Rows(i).DefaultCellStyle.BackColor = Color.Yellow
                     count1 = count1 + 1

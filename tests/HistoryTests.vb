@@ -70,11 +70,13 @@ Public Class HistoryTests
         Fresh()
         Dim img = Images("客", "001.jpg")(0)
         Put("Count/00000007", "older order")
-        Local(Line("発注待機", "2026/02/03 04:05:06", "0", "客", "*" & img & "*001.jpg*客"))
+        Local(Line("発注待機", "2026/02/03 04:05:06", "0", "客", "*" & img & "*001.jpg*客"), Line("再注文", "2026/01/01 10:00:00", "5", "b"))
         OnUi(Sub()
                  Using a As New Answers()
                      Dim d = Open2()
+                     Row(d, "0005").Cells(0).Value = False
                      d.Button1.PerformClick()
+                     Assert.Equal("再注文", CStr(Row(d, "0005").Cells(1).Value))
                      Dim r = d.DataGridView1.Rows(0)
                      Assert.Equal("発注済", CStr(r.Cells(1).Value))
                      Assert.Equal("0008", CStr(r.Cells(3).Value))
@@ -91,6 +93,20 @@ Public Class HistoryTests
         Assert.Contains("テスト写真館 様", File.ReadAllText(LocalPath("log/" & IDPW & "_0008_log.txt"), SJIS))
         Assert.True(File.Exists(LocalPath("infomation/Order_No.0008_" & IDPW & ".txt")))
         Assert.Equal("OFF", Served("log/onoff_" & IDPW & ".csv").Trim())
+    End Sub
+
+    <Fact>
+    Public Sub WithoutTheServerStatusesEachRowKeepsItsOwnTick()
+        Fresh()
+        Local(Line("発注済", "2026/01/01 10:00:02", "2", "b").Replace("TRUE,", "FALSE,"), Line("発注待機", "2026/01/01 10:00:01", "0", "a"))
+        OnUi(Sub()
+                 Using a As New Answers()
+                     Ui.Dialog2.Show()
+                     Pump()
+                 End Using
+             End Sub)
+        Assert.Contains(Saved(), Function(l) l.StartsWith("False,") AndAlso l.Contains(",b,"))
+        Assert.Contains(Saved(), Function(l) l.StartsWith("True,") AndAlso l.Contains(",a,"))
     End Sub
 
     <Fact>

@@ -36,6 +36,11 @@ Public Class NoticeAndDialogTests
                      Pump()
                      Assert.Equal("既読", CStr(again.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "年末のご案内").Cells(0).Value))
                      Assert.Equal("新規", CStr(again.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "新商品").Cells(0).Value))
+                     ' A refresh that cannot reach the server closes the list and keeps the marks.
+                     serverftp = "http://127.0.0.1:1/"
+                     GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(again.Label1, New Object() {EventArgs.Empty})
+                     Assert.Contains("予期せぬエラーが発生しました。", a.All)
+                     Assert.Contains("既読,年末のご案内,", File.ReadAllText(LocalPath("infomation/outfilelist2.csv"), SJIS))
                  End Using
              End Sub)
         Assert.Equal("年末のご案内:年末年始の営業について", shown)

@@ -77,6 +77,11 @@ Public Class OrderFormTests
                      Dim f4 = Open4()
                      f4.Button3.PerformClick()
                      Assert.Equal("お客様名を入力してください。", a.Texts.Last)
+                     ' A click on the placeholder empties the box; registering then still asks for the name.
+                     f4.TextBox1.Text = "※必ずご記入ください"
+                     GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f4.TextBox1, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                     f4.Button3.PerformClick()
+                     Assert.Equal("お客様名を入力してください。", a.Texts.Last)
                      f4.TextBox1.Text = "客"
                      f4.Button3.PerformClick()
                      Assert.Equal("画像ファイルを登録してください。", a.Texts.Last)
@@ -89,6 +94,10 @@ Public Class OrderFormTests
                      f4.Button3.PerformClick()
                      Assert.Equal("商品選択 Ｂ Ｄ の設定を確認してください。", a.Texts.Last)
                      Assert.Equal(Color.LightPink, f4.ComboBox6.BackColor)
+                     ' A slot with both a missing colour and a zero count is still named once.
+                     f4.NumericUpDown2.Value = 0
+                     f4.Button3.PerformClick()
+                     Assert.Equal("商品選択 Ｂ Ｄ の設定を確認してください。", a.Texts.Last)
                  End Using
              End Sub)
         Assert.Empty(History())
