@@ -363,9 +363,10 @@ Partial Public Class Form5
                 My.Computer.Network.DownloadFile(serverftp2 & "Count/" & "ordercount.csv", VArband5, serverftp3, serverftp4, False, 10000, True)
             Catch ex As System.Exception
                 VSum += 1
-                ' The loop retries at once with no wait, and the eleventh failure ends the submit.
+                ' The loop retries at once with no wait. The eleventh failure asks: Retry starts
+                ' eleven more tries, Cancel ends the submit.
                 If VSum >= 11 Then
-                    MessageBox.Show("ネット回線異常", "注文番号を取得できませんでした。", MessageBoxButtons.RetryCancel, MessageBoxIcon.Question)
+                    If MessageBox.Show("ネット回線異常", "注文番号を取得できませんでした。", MessageBoxButtons.RetryCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Retry Then VSum = 0 : Continue Do
                     Button7.Enabled = True
                     Exit Sub
                 End If
@@ -388,19 +389,19 @@ Partial Public Class Form5
             If VComb1(i).Text <> "アルバム選択" Then
                 If VField(i) = 0 Then 'リストが空
                     VButton2(i).BackColor = System.Drawing.Color.LightPink
-                    ' Each failed check adds a weight by slot: A 1000, B 200, C 30, D 4. One
-                    ' failure in A and one in C give 1030, which is later read back digit by digit
+                    ' A slot with a failed check adds its weight once: A 1000, B 200, C 30, D 4.
+                    ' Failures in A and in C give 1030, which is later read back digit by digit
                     ' as A and C.
                     VSum = VSum + (i + 1) * 10 ^ (3 - i)
                 End If
                 ' A colour is only required when the colour list has entries.
                 If VComb2(i).Items.Count > 0 And VComb2(i).Text = "色選択" Then
                     VComb2(i).BackColor = System.Drawing.Color.LightPink
-                    VSum = VSum + (i + 1) * 10 ^ (3 - i)
+                    If Mid(VSum.ToString("0000"), i + 1, 1) = "0" Then VSum = VSum + (i + 1) * 10 ^ (3 - i)
                 End If
                 If VUpDown2(i).Value = 0 Then
                     VUpDown2(i).BackColor = System.Drawing.Color.LightPink
-                    VSum = VSum + (i + 1) * 10 ^ (3 - i)
+                    If Mid(VSum.ToString("0000"), i + 1, 1) = "0" Then VSum = VSum + (i + 1) * 10 ^ (3 - i)
                 End If
             Else
                 ' A slot with no album chosen must also have no images. If it has images, it is

@@ -23,7 +23,7 @@ Partial Public Class Form5
         Dim ImagePATH As String = ""
         Dim ImagePATH2 As String = member_dir2 & "/"
         Dim ImagePATH1 As String = ""
-        Dim ImagePATH5 As String = ""
+        Dim ImagePATH5 As String = "C:/Zalrivik_Album/SL/" & LoginZENTAI
         Dim ImagePATH9 As String = ""
         Dim now2 As Date = Now
         Dim ImagehenP(3) As String
@@ -157,7 +157,7 @@ Partial Public Class Form5
         Dim ImagePATH1 As String = ""
         Dim ImagePATH5 As String = ""
         Dim ImagePATH9 As String = ""
-        Dim sw1 As StreamWriter = New StreamWriter(kenshou1, False, Encoding.GetEncoding("Shift_JIS"))
+        Using sw1 As StreamWriter = New StreamWriter(kenshou1, False, Encoding.GetEncoding("Shift_JIS"))
         Dim i As Integer
         For i = 0 To 3
             If max_koma(i) > 0 Then
@@ -169,7 +169,7 @@ Partial Public Class Form5
                     ImagePATH1 = DataGridView(i)(3, j).Value
                     Dim FI As New FileInfo(ImagePATH1)
                     R2 = FI.Extension
-                    ImagePATH = member_dir2 & "/" & LoginZENTAI & "_" & j.ToString & R2
+                    ImagePATH = member_dir2 & "/" & LoginZENTAI & "_" & i.ToString & "-" & j.ToString & R2
                     Call uploadMain(ImagePATH1, ImagePATH)
                     sw1.WriteLine(ImagePATH)
                     ImagePATH5 = ImagePATH5 + i.ToString + "-" + j.ToString + R2 + "," + DataGridView(i)(2, j).Value + vbCrLf
@@ -193,34 +193,34 @@ Partial Public Class Form5
 
         ImagePATH1 = serverftp2 & ID_PW & "/" & OrderCount.ToString("0000") & "_order_info.csv"
         ImagePATH3 = "C:/Zalrivik_Album/order_info.csv"
-        Dim sw2 As StreamWriter = New StreamWriter(ImagePATH3, True, Encoding.GetEncoding("Shift_JIS"))
+        Using sw2 As StreamWriter = New StreamWriter(ImagePATH3, False, Encoding.GetEncoding("Shift_JIS"))
         sw2.WriteLine("OP3")
         sw2.WriteLine(TextBox1.Text)
         sw2.WriteLine(R3)
         If ComboBox1.Text <> "アルバム選択" Then
-            R4 = ComboBox1.SelectedItem.ToString & "," & ComboBox3.SelectedItem.ToString & "," & NumericUpDown1.Value.ToString
+            R4 = ComboBox1.SelectedItem.ToString & "," & If(ComboBox3.SelectedItem, "---").ToString & "," & NumericUpDown1.Value.ToString
             sw2.WriteLine(R4)
         End If
         If ComboBox4.Text <> "アルバム選択" Then
-            R4 = ComboBox4.SelectedItem.ToString & "," & ComboBox6.SelectedItem.ToString & "," & NumericUpDown2.Value.ToString
+            R4 = ComboBox4.SelectedItem.ToString & "," & If(ComboBox6.SelectedItem, "---").ToString & "," & NumericUpDown2.Value.ToString
             sw2.WriteLine(R4)
         End If
         If ComboBox7.Text <> "アルバム選択" Then
-            R4 = ComboBox7.SelectedItem.ToString & "," & ComboBox9.SelectedItem.ToString & "," & NumericUpDown3.Value.ToString
+            R4 = ComboBox7.SelectedItem.ToString & "," & If(ComboBox9.SelectedItem, "---").ToString & "," & NumericUpDown3.Value.ToString
             sw2.WriteLine(R4)
         End If
         If ComboBox10.Text <> "アルバム選択" Then
-            R4 = ComboBox10.SelectedItem.ToString & "," & ComboBox12.SelectedItem.ToString & "," & NumericUpDown4.Value.ToString
+            R4 = ComboBox10.SelectedItem.ToString & "," & If(ComboBox12.SelectedItem, "---").ToString & "," & NumericUpDown4.Value.ToString
             sw2.WriteLine(R4)
         End If
-        sw2.Close()
+        End Using
         Call uploadMain(ImagePATH3, ImagePATH1)
         sw1.WriteLine(ImagePATH1)
         ImagePATH1 = serverftp2 & ID_PW & "/" & OrderCount.ToString("0000") & "_END.txt"
         ImagePATH3 = "C:/Zalrivik_Album/END.txt"
         Call uploadMain(ImagePATH3, ImagePATH1)
         sw1.WriteLine(ImagePATH1)
-        sw1.Close()
+        End Using
         watashi1 = 0
         Call upkensho()
 
@@ -425,6 +425,7 @@ Partial Public Class Form5
         Dim comb2() As ComboBox = {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
         Dim KOMA() As NumericUpDown = {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
         comb2(g).Items.Clear()
+        If comb1(g).Text = "" Then comb1(g).Text = "アルバム選択"
         If comb1(g).Text <> "アルバム選択" Then
             Dim Ain As String = comb1(g).SelectedItem.ToString
             Dim Ain2 As String = ""

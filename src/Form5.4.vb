@@ -18,7 +18,7 @@ Partial Public Class Form5
         Dim Num As Integer = 0
         Dim NumU() As NumericUpDown = {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
         '色リセット
-        NumU(Num).BackColor = Color.White
+        CType(sender, NumericUpDown).BackColor = Color.White
         If sender.Equals(NumericUpDown1) Then
             Num = 0
         End If
@@ -96,6 +96,7 @@ Partial Public Class Form5
         ' Cleared first, so a row set back to "アルバム選択" ends with no colours and EnableC disables
         ' its colour box.
         ComB(Num).Items.Clear()
+        If ComA(Num).Text = "" Then ComA(Num).Text = "アルバム選択"
         If ComA(Num).Text = "アルバム選択" Then
             '何もしない！
         Else
@@ -217,8 +218,8 @@ Partial Public Class Form5
                     End If
                 Else
                     ComA(i).Enabled = True
-                    ' Rows 2 to 4 enable the colour box only with two or more colours.
-                    If ComB(i).Items.Count > 1 Then
+                    ' Rows 2 to 4, like row 1, need at least one colour to enable the colour box.
+                    If ComB(i).Items.Count > 0 Then
                         ComB(i).Enabled = True
                     Else
                         ComB(i).Enabled = False

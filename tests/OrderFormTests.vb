@@ -146,6 +146,7 @@ Public Class OrderFormTests
         Assert.Equal("*" & a1(0) & "*1.jpg*A", c(23))
         Assert.Equal("*" & b1(0) & "*2.jpg*B*" & b1(1) & "*3.gif*B", c(24))
         Assert.Equal({"", ""}, c.Skip(25).Take(2).ToArray())
+        Assert.False(Directory.Exists("_1"))
     End Sub
 
     <Fact>
@@ -164,6 +165,35 @@ Public Class OrderFormTests
                      f5.Button3.PerformClick()
                      Assert.StartsWith("商品選択 Ｂ の設定を確認してください。", a.Texts.Last)
                      Assert.Equal(Color.LightPink, f5.ComboBox4.BackColor)
+                     ' Slot A: album with colours, but no images, no colour and quantity 0.
+                     f5.ComboBox1.SelectedItem = "ハードカバー"
+                     f5.Button6.PerformClick()
+                     f5.NumericUpDown1.Value = 0
+                     f5.Button3.PerformClick()
+                     Assert.StartsWith("商品選択 Ａ Ｂ の設定を確認してください。", a.Texts.Last)
+                 End Using
+             End Sub)
+        Assert.Empty(History())
+    End Sub
+
+    <Fact>
+    Public Sub Form5LowerRowTakesAOneColourProductAndACopiedEmptyAlbum()
+        Fresh()
+        Put("Count/ordercount.csv", "0")
+        ALITM1(0, 4) = "True" : ALITM1(2, 4) = "単色品" : ALITMColor("単色品") = "黒"
+        Dim imgs = Images("客D/x", "1.jpg")
+        OnUi(Sub()
+                 Using a As New Answers(DialogResult.OK)
+                     Dim f5 = Open5()
+                     Drop(f5.Button201, imgs)
+                     f5.ComboBox4.SelectedItem = "単色品"
+                     Assert.True(f5.ComboBox6.Enabled)
+                     ' What pressing the box does when row 1 has no album.
+                     f5.ComboBox4.SelectedIndex = f5.ComboBox1.SelectedIndex
+                     Assert.Equal("アルバム選択", f5.ComboBox4.Text)
+                     f5.RichTextBox1.Text = "メモ"
+                     f5.Button3.PerformClick()
+                     Assert.StartsWith("商品選択 Ｂ の設定を確認してください。", a.Texts.Last)
                  End Using
              End Sub)
         Assert.Empty(History())
