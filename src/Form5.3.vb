@@ -480,7 +480,7 @@ Partial Public Class Form5
     End Sub
     Private Sub TextBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles TextBox1.MouseDown
         If TextBox1.Text = "※必ずご記入ください" Then
-            TextBox1.Text = " "
+            TextBox1.Text = ""
             Application.DoEvents()
         End If
     End Sub

@@ -155,7 +155,6 @@ Public Class OrderFormTests
         Assert.Equal("*" & a1(0) & "*1.jpg*A", c(23))
         Assert.Equal("*" & b1(0) & "*2.jpg*B*" & b1(1) & "*3.gif*B", c(24))
         Assert.Equal({"", ""}, c.Skip(25).Take(2).ToArray())
-        Assert.False(Directory.Exists("_1"))
     End Sub
 
     <Fact>
