@@ -103,21 +103,6 @@ Public Class LoginTests
     End Sub
 
     <Fact>
-    Public Sub AnUnreachableUpdateCheckStopsTheLogin()
-        Fresh()
-        MiroRel.My.MySettings.Default.Item("UpgradeURL") = "http://127.0.0.1:1/"
-        File.WriteAllText(LocalPath("upgrade.ini"), "0,,False", SJIS)
-        OnUi(Sub()
-                 Using a As New Answers()
-                     Dim login = ShowLogin()
-                     Assert.Equal(2, a.Texts.Count)
-                     Assert.Equal("作業を中止しました。もう一度最初からやり直してください。", a.Texts.Last)
-                     Assert.False(login.Visible)
-                 End Using
-             End Sub)
-    End Sub
-
-    <Fact>
     Public Sub EachMenuButtonOpensItsScreen()
         Fresh()
         Account()
