@@ -1313,6 +1313,7 @@ error1:
 
         num = 0
         numd1 = New NumericUpDown() {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
+        CType(sender, NumericUpDown).BackColor = Color.White
 
         If sender.Equals(NumericUpDown1) Then
             num = 0
@@ -1323,7 +1324,6 @@ error1:
         If sender.Equals(NumericUpDown3) Then
             num = 2
         End If
-        numd1(num).BackColor = Color.White
 
         If numd1(num).Value > 0 Then
             GroupBoxes1(num).Enabled = True
