@@ -128,7 +128,7 @@ Public Class M1_Form1
             End If
 
             Dim path1a As String
-            Dim str2, str6, str7 As String
+            Dim str2, str6, readState As String
             Dim sw1 As IO.StreamWriter
 
 
@@ -146,7 +146,7 @@ Public Class M1_Form1
 
             path1a = path1 & "/outfilelist2.csv"
 
-            Dim dicFavShortName As New Dictionary(Of String, String)
+            Dim savedReadStates As New Dictionary(Of String, String)
 
             If IO.File.Exists(path1a) = True Then
                 Dim objReader1 As New Microsoft.VisualBasic.FileIO.TextFieldParser(path1a, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -154,11 +154,11 @@ Public Class M1_Form1
                 objReader1.SetDelimiters(",")
 
                 Do While Not objReader1.EndOfData
-                    Dim csvXXX = objReader1.ReadFields
+                    Dim fields = objReader1.ReadFields
                     ' 2・3カラム目をキーにして、1カラム目を値としてディクショナリに登録
-                    str2 = csvXXX(1) & "_" & csvXXX(2)
-                    If Not dicFavShortName.ContainsKey(str2) Then
-                        dicFavShortName.Add(str2, csvXXX(0))
+                    str2 = fields(1) & "_" & fields(2)
+                    If Not savedReadStates.ContainsKey(str2) Then
+                        savedReadStates.Add(str2, fields(0))
                     End If
                 Loop
                 objReader1.Dispose()
@@ -216,7 +216,7 @@ Public Class M1_Form1
                 Exit Sub
             End If
 
-            str7 = ""
+            readState = ""
 
             .Rows.Clear()
             Dim objReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(path1a, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -224,21 +224,21 @@ Public Class M1_Form1
             objReader2.SetDelimiters(",")
 
             Do While Not objReader2.EndOfData
-                Dim csvXXX = objReader2.ReadFields
-                str1 = csvXXX(0).Replace(".cgi", "")
+                Dim fields = objReader2.ReadFields
+                str1 = fields(0).Replace(".cgi", "")
                 str1 = str1.Replace(".csv", "")
                 str1 = str1.Replace("lib", "")
-                If str1 = csvXXX(0) Then
+                If str1 = fields(0) Then
 
                     Dim strings As String() = str1.Split("_"c)
                     str2 = Mid(strings(0), 1, 4) & "/" & Mid(strings(0), 5, 2) & "/" & Mid(strings(0), 7, 2) & " " & Mid(strings(0), 9, 2) & ":" & Mid(strings(0), 11, 2) & ":" & Mid(strings(0), 13, 2)
 
-                    If dicFavShortName.ContainsKey(strings(1) & "_" & str2) Then
-                        str7 = dicFavShortName.Item(strings(1) & "_" & str2)
+                    If savedReadStates.ContainsKey(strings(1) & "_" & str2) Then
+                        readState = savedReadStates.Item(strings(1) & "_" & str2)
                     Else
-                        str7 = "新規"
+                        readState = "新規"
                     End If
-                    .Rows.Add(str7, strings(1), str2)
+                    .Rows.Add(readState, strings(1), str2)
                 End If
             Loop
             objReader2.Dispose()
