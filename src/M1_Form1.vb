@@ -376,35 +376,32 @@ Public Class M1_Form1
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         '行列の位置が0始まり
         Dim intRow As Integer
-        Dim intColumn As Integer
 
         If e.ColumnIndex = 1 And e.RowIndex > -1 Then
             intRow = e.RowIndex
-            intColumn = e.ColumnIndex
             Dim count1 As Integer
-            Dim path1, str1 As String
+            Dim noticeName, localFile As String
             Dim sr As IO.StreamReader
             count1 = 0
             LoginID = TextBox1.Text
             LoginPW = TextBox2.Text
 
             With DataGridView1
-                path1 = .Item(2, intRow).Value
-                path1 = path1.Replace("/", "")
-                path1 = path1.Replace(":", "")
-                path1 = path1.Replace(" ", "")
-                path1 = path1 + "_" + .Item(1, intRow).Value
+                noticeName = .Item(2, intRow).Value
+                noticeName = noticeName.Replace("/", "")
+                noticeName = noticeName.Replace(":", "")
+                noticeName = noticeName.Replace(" ", "")
+                noticeName = noticeName + "_" + .Item(1, intRow).Value
 
                 M1_Dialog1.Text = .Item(1, intRow).Value
                 M1_Dialog1.RichTextBox1.Text = ""
-                str1 = "C:/Zalrivik_Album/infomation/" & path1
+                localFile = "C:/Zalrivik_Album/infomation/" & noticeName
 
-                Dim str2, str3 As String
+                Dim noticeUrl As String
 
-                str2 = LoginID + "_" + LoginPW
-                str3 = serverftp2 & "info/" & str2 & "/" & path1
+                noticeUrl = serverftp2 & "info/" & LoginID & "_" & LoginPW & "/" & noticeName
 
-                If Not IsInsideFolder("C:/Zalrivik_Album/infomation", str1) Then
+                If Not IsInsideFolder("C:/Zalrivik_Album/infomation", localFile) Then
                     MsgBox("予期せぬエラーが発生しました。")
 
                     Exit Sub
@@ -412,7 +409,7 @@ Public Class M1_Form1
 
 200:
                 Try
-                    My.Computer.Network.DownloadFile(str3, str1, "YOUR_FTP_USER", "YOUR_FTP_PASSWORD", False, 1000, True)
+                    My.Computer.Network.DownloadFile(noticeUrl, localFile, "YOUR_FTP_USER", "YOUR_FTP_PASSWORD", False, 1000, True)
                 Catch ex As Exception
                     count1 = count1 + 1
                     If count1 < 11 Then
@@ -424,7 +421,7 @@ Public Class M1_Form1
                     Exit Sub
                 End Try
 
-                sr = New IO.StreamReader(str1, System.Text.Encoding.GetEncoding("Shift_JIS"))
+                sr = New IO.StreamReader(localFile, System.Text.Encoding.GetEncoding("Shift_JIS"))
                 M1_Dialog1.RichTextBox1.Text = sr.ReadToEnd()
                 sr.Close()
 
