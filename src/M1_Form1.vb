@@ -51,8 +51,6 @@ Public Class M1_Form1
             Dim line2() As String
             count1 = 0
             count2 = 0
-            Dim ss As String
-            ss = ""
 
 
             Dim objReader2 As New Microsoft.VisualBasic.FileIO.TextFieldParser(path1a, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -118,9 +116,7 @@ Public Class M1_Form1
             Dim count1, count2 As Integer
             count1 = 0
             count2 = 0
-            Dim line1() As String
-            Dim ss, str1 As String
-            ss = ""
+            Dim str1 As String
             Dim path1 As String = "C:/Zalrivik_Album/infomation"
             'フォルダがない場合は作成 
             If System.IO.Directory.Exists(path1) = False Then
@@ -128,7 +124,7 @@ Public Class M1_Form1
             End If
 
             Dim path1a As String
-            Dim str2, str6, readState As String
+            Dim str2, readState As String
             Dim sw1 As IO.StreamWriter
 
 
@@ -168,11 +164,10 @@ Public Class M1_Form1
             path1a = path1 & "/outfilelist.csv"
 
             str2 = "./"
-            Dim retBytes As Byte()
             postData.Add("pdir1", str2)
 
             Try
-                retBytes = wClient.UploadValues(strPUpload, postData)
+                wClient.UploadValues(strPUpload, postData)
             Catch ex As Exception
                 wClient.Dispose()
                 MsgBox("予期せぬエラーが発生しました。")
@@ -183,7 +178,6 @@ Public Class M1_Form1
 
             Dim count3 As Integer
             count3 = 0
-            str6 = ""
 100:
             Try
                 My.Computer.Network.DownloadFile(serverftp2 & "info/" & LoginID & "_" & LoginPW & "/output.csv", path1a, "YOUR_FTP_USER", "YOUR_FTP_PASSWORD", False, 1000, True)
@@ -291,13 +285,6 @@ Public Class M1_Form1
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        Dim count1 As Integer
-        count1 = 0
-        Dim path1 As String = "C:/Zalrivik_Album/infomation.txt"
-
-        '残りの秒数を取得
-        count1 = endtime.Subtract(Now).TotalSeconds
-
         '画面を更新
         Application.DoEvents()
 
@@ -327,8 +314,6 @@ Public Class M1_Form1
         LoginID = TextBox1.Text
         LoginPW = TextBox2.Text
 
-        Dim str1 As String
-        str1 = ""
         With DataGridView1
             Dim path1 As String = "C:/Zalrivik_Album/infomation"
             Dim j As Integer
@@ -338,9 +323,6 @@ Public Class M1_Form1
             Dim count1, count2 As Integer
             count1 = 0
             count2 = 0
-            Dim sw1 As IO.StreamWriter
-            Dim path1a As String
-            path1a = path1 & "/outfilelist2.csv"
             count1 = 0
             count2 = 0
 
