@@ -1,7 +1,6 @@
 Option Compare Text
 Public Class M1_Form1
     Dim starttime As DateTime
-    Dim nowtime As DateTime
     Dim endtime As DateTime
     Dim Hei1 As Boolean
 
