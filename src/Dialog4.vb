@@ -10,7 +10,7 @@ Public Class Dialog4
         Label7.Text = Username1
         Label8.Text = Usertanto1
         Label9.Text = UserTel1
-        Label10.Text = UserEmaul
+        Label10.Text = UserEmail
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click

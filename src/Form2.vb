@@ -126,7 +126,7 @@ retry2:
 
             Usertanto1 = currentRow2(6)
             UserTel1 = currentRow2(7)
-            UserEmaul = currentRow2(8)
+            UserEmail = currentRow2(8)
             TextFieldParser14.Dispose()     '2020.4.1 
         Catch ex As Exception
             MsgBox("サーバー情報をダウンロードできません。" & vbNewLine & "お客様情報に誤りがあります。")

@@ -10,7 +10,7 @@ Module Module1
     Public OPE1 As String = ""
     Public Usertanto1 As String = ""
     Public UserTel1 As String = ""
-    Public UserEmaul As String = ""
+    Public UserEmail As String = ""
     ' Which form opened Dialog2: 0 Form1, 1 Form3, 2 Form4, 3 Form5.
     Public OPE2 As Integer
 

@@ -86,7 +86,7 @@ Public Class NoticeAndDialogTests
         Userbango1 = "C0042"
         Usertanto1 = "山田"
         UserTel1 = "03-0000-0000"
-        UserEmaul = "shop@example.test"
+        UserEmail = "shop@example.test"
         Dim seen As String = Nothing
         OnUi(Sub()
                  Using a As New Answers()
