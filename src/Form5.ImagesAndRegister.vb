@@ -39,8 +39,6 @@ Partial Public Class Form5
         VLable(1) = Label11
         VLable(2) = Label12
         VLable(3) = Label13
-        Dim vgyo As Integer = 0
-        Dim vnen As Integer = 0
         Dim VSelect As Integer = 0
         ' The slot follows the sender. An unknown sender falls through to slot 0.
         If sender.Equals(Button101) Or sender.Equals(DataGridView1) Then
@@ -61,7 +59,6 @@ Partial Public Class Form5
         Dim VDropfile1() As String
         VDropfile1 = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
         VDataGridView1 = VDataGridView(VSelect)
-        Dim VKoma1 As String = ""
         Dim VKoma2 As Integer = 0
         Dim VKoma3 As Integer = 0
         Dim Vdefo2 As String = ""
@@ -240,11 +237,7 @@ Partial Public Class Form5
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             filename1 = OpenFileDialog1.FileNames()
             VDataGridView1 = VDataGridView(VSelect)
-            Dim VKoma1 As String = ""
             Dim VKoma2 As Integer = 0
-            Dim VKoma3 As Integer = 0
-            Dim Vdefo2 As String = ""
-            Dim VHuruku As Integer = 0
             If Not Directory.Exists(filename1(0)) Then
                 For i As Integer = 0 To filename1.Length - 1 Step 1
                     VNamae = New System.IO.FileInfo(filename1(i))

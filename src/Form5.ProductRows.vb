@@ -101,7 +101,6 @@ Partial Public Class Form5
             '何もしない！
         Else
             Dim APickUpText As String = ComA(Num).SelectedItem.ToString
-            Dim APickUpS As String = ""
             Dim APickUpColor As String = ""
             If ALITMColor.ContainsKey(APickUpText) Then
                 APickUpColor = ALITMColor(APickUpText)

@@ -17,11 +17,6 @@ Partial Public Class Form5
         Dim R1, R2, R3, R4 As String
         Dim xx As Integer
         xx = 0
-        Dim Button() As Button = {Button101, Button201, Button301, Button401}
-        Dim ID_PW As String = LoginID & "_" & LoginPW
-        Dim member_dir2 As String = serverftp2 & "order/" & ID_PW
-        Dim ImagePATH As String = ""
-        Dim ImagePATH2 As String = member_dir2 & "/"
         Dim ImagePATH1 As String = ""
         Dim ImagePATH5 As String = "C:/Zalrivik_Album/SL/" & LoginZENTAI
         Dim ImagePATH9 As String = ""
@@ -29,7 +24,6 @@ Partial Public Class Form5
         Dim ImagehenP(3) As String
         Dim rirekih As String = ""
         R1 = RichTextBox1.Text
-        Dim ImagehenPin As String = ""
         xx = 0
         ReDim rireki1(26)
         Dim i As Integer
@@ -153,10 +147,8 @@ Partial Public Class Form5
         Dim ID_PW As String = LoginID & "_" & LoginPW
         Dim member_dir2 As String = serverftp2 & "order/" & ID_PW
         Dim ImagePATH As String = ""
-        Dim ImagePATH2 As String = member_dir2 & "/"
         Dim ImagePATH1 As String = ""
         Dim ImagePATH5 As String = ""
-        Dim ImagePATH9 As String = ""
         Using sw1 As StreamWriter = New StreamWriter(kenshou1, False, Encoding.GetEncoding("Shift_JIS"))
         Dim i As Integer
         For i = 0 To 3
@@ -348,10 +340,6 @@ Partial Public Class Form5
     End Sub
     Private Sub Clear1()
         EnableChang1(True)
-        Dim Button() As Button = {Button101, Button201, Button301, Button401}
-        Dim comb1() As ComboBox = {ComboBox1, ComboBox4, ComboBox7, ComboBox10}
-        Dim comb2() As ComboBox = {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
-        Dim KOMA() As NumericUpDown = {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
         EnableC()
         ComboBox1.Enabled = True
         NumericUpDown1.Enabled = True
@@ -428,7 +416,6 @@ Partial Public Class Form5
         If comb1(g).Text = "" Then comb1(g).Text = "アルバム選択"
         If comb1(g).Text <> "アルバム選択" Then
             Dim Ain As String = comb1(g).SelectedItem.ToString
-            Dim Ain2 As String = ""
             Dim msg As String = ""
             If ALITMColor.ContainsKey(Ain) Then
                 msg = ALITMColor(Ain)

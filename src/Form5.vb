@@ -94,9 +94,6 @@ Partial Public Class Form5
         Button8.Text = My.Settings.Clip2
         CheckBox1.Checked = My.Settings.PSDOK
         Button3.Enabled = True
-        Dim Meg As Integer = 0
-        Dim C1 As Integer = 0
-        Dim SWK As String = ""
         ' The main form is minimized and relabelled while this window is open.
         Form1.Cursor = Cursors.Default
         Form1.WindowState = FormWindowState.Minimized
@@ -197,7 +194,6 @@ Partial Public Class Form5
         Dim Folder() As String
 
         Folder = CType(e.Data.GetData("FileDrop", False), String())
-        Dim FP As String = ""
         ' Only the first dropped path is used. A dropped file, rather than a folder, does nothing.
         If System.IO.Directory.Exists(Folder(0)) = True Then
             Dim FNAME As String
