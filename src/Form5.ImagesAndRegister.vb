@@ -71,7 +71,7 @@ Partial Public Class Form5
             ' example, C:\A\B\x.jpg gives "A".
             Vdefo2 = d1.Parent.FullName
             d1 = New System.IO.DirectoryInfo(Vdefo2)
-            Vdefo2 = d1.Parent.Name.ToString
+            Vdefo2 = d1.Parent.Name
             ' A name that is already typed and differs from the folder is replaced only if the
             ' user agrees. An empty box or the placeholder is overwritten without asking.
             If TextBox1.Text <> "" And TextBox1.Text <> "※必ずご記入ください" And TextBox1.Text <> Vdefo2 Then
@@ -132,7 +132,7 @@ Partial Public Class Form5
             VRen1 = ""
             ' For a dropped folder the name comes from its parent. Dropping C:\A\B gives "A", the
             ' same folder as for a file dropped from inside B.
-            Vdefo2 = d1.Parent.Name.ToString
+            Vdefo2 = d1.Parent.Name
             If TextBox1.Text <> "" And TextBox1.Text <> "※必ずご記入ください" And TextBox1.Text <> Vdefo2 Then
                 Dim bko3 As DialogResult = System.Windows.Forms.MessageBox.Show("フォルダー名をお客様名にしますか？" & vbCrLf & vbCrLf & "フォルダー名：" & Vdefo2, "フォルダー名⇒ファイル名",
                                      System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question)
