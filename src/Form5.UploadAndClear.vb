@@ -14,7 +14,7 @@ Partial Public Class Form5
         Dim DataGridView() As DataGridView = {DataGridView1, DataGridView21, DataGridView31, DataGridView41}
         Dim max_koma() As Integer = {DataGridView1.Rows.Count, DataGridView21.Rows.Count, DataGridView31.Rows.Count, DataGridView41.Rows.Count}
         Dim kom() As Label = {Label10, Label11, Label12, Label13}
-        Dim R1, R2, R3, R4 As String
+        Dim R1, R2, R4 As String
         Dim xx As Integer
         xx = 0
         Dim ImagePATH1 As String = ""
@@ -109,8 +109,7 @@ Partial Public Class Form5
             rireki1(18) = "---"
             rireki1(19) = "---"
         End If
-        R3 = RichTextBox1.Text
-        R4 = R3.Replace(ControlChars.Cr & ControlChars.Lf, "#crlf#")
+        R4 = RichTextBox1.Text.Replace(ControlChars.Cr & ControlChars.Lf, "#crlf#")
         R4 = R4.Replace(ControlChars.Cr, "#crlf#")
         R4 = R4.Replace(ControlChars.Lf, "#crlf#")
         R4 = R4.Replace(ControlChars.Cr + ControlChars.Lf, "#crlf#")
