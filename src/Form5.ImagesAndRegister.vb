@@ -29,7 +29,7 @@ Partial Public Class Form5
         VButton(2) = Button301
         VButton(3) = Button401
         Dim VDataGridView(3) As DataGridView
-        Dim VDataGridView1 As DataGridView
+        Dim VSlotGrid As DataGridView
         VDataGridView(0) = DataGridView1
         VDataGridView(1) = DataGridView21
         VDataGridView(2) = DataGridView31
@@ -58,46 +58,46 @@ Partial Public Class Form5
         Dim VRen1 As String
         Dim VDropfile1() As String
         VDropfile1 = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
-        VDataGridView1 = VDataGridView(VSelect)
+        VSlotGrid = VDataGridView(VSelect)
         Dim VKoma2 As Integer = 0
         Dim VKoma3 As Integer = 0
-        Dim Vdefo2 As String = ""
-        Dim VHuruku As Integer = 0
+        Dim VFolderName As String = ""
+        Dim VAlreadyListed As Integer = 0
         ' Only the first dropped item decides between file mode and folder mode. In folder mode
         ' the other dropped items are not read.
         If Not Directory.Exists(VDropfile1(0)) Then
             Dim d1 As New System.IO.DirectoryInfo(VDropfile1(0))
             ' The customer name comes from the folder two levels above the dropped file. For
             ' example, C:\A\B\x.jpg gives "A".
-            Vdefo2 = d1.Parent.FullName
-            d1 = New System.IO.DirectoryInfo(Vdefo2)
-            Vdefo2 = d1.Parent.Name
+            VFolderName = d1.Parent.FullName
+            d1 = New System.IO.DirectoryInfo(VFolderName)
+            VFolderName = d1.Parent.Name
             ' A name that is already typed and differs from the folder is replaced only if the
             ' user agrees. An empty box or the placeholder is overwritten without asking.
-            If TextBox1.Text <> "" And TextBox1.Text <> "※必ずご記入ください" And TextBox1.Text <> Vdefo2 Then
-                Dim bko4 As DialogResult = System.Windows.Forms.MessageBox.Show("フォルダー名をお客様名にしますか？" & vbCrLf & vbCrLf & "フォルダー名：" & Vdefo2, "フォルダー名⇒ファイル名",
+            If TextBox1.Text <> "" And TextBox1.Text <> "※必ずご記入ください" And TextBox1.Text <> VFolderName Then
+                Dim nameAnswer As DialogResult = System.Windows.Forms.MessageBox.Show("フォルダー名をお客様名にしますか？" & vbCrLf & vbCrLf & "フォルダー名：" & VFolderName, "フォルダー名⇒ファイル名",
                                      System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question)
-                If bko4 = Windows.Forms.DialogResult.Yes Then
-                    TextBox1.Text = Vdefo2
+                If nameAnswer = Windows.Forms.DialogResult.Yes Then
+                    TextBox1.Text = VFolderName
                 End If
             Else
-                TextBox1.Text = Vdefo2
+                TextBox1.Text = VFolderName
             End If
             For i As Integer = 0 To VDropfile1.Length - 1
                 VNamae = New System.IO.FileInfo(VDropfile1(i))
-                VHuruku = 0
+                VAlreadyListed = 0
                 If VKoma2 = 0 Then
-                    For j As Integer = 0 To VDataGridView1.Rows.Count - 1
+                    For j As Integer = 0 To VSlotGrid.Rows.Count - 1
                         ' Only file names are compared, not paths, and under Option Compare Text
                         ' the match ignores case. Rows added earlier in the same drop also count.
-                        If VNamae.Name = VDataGridView1.Item(2, j).Value Then
-                            VHuruku = 1
+                        If VNamae.Name = VSlotGrid.Item(2, j).Value Then
+                            VAlreadyListed = 1
                         End If
                     Next
-                    If VHuruku = 1 Then
-                        Dim bko1 As DialogResult = System.Windows.Forms.MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & VNamae.Name & vbCrLf & vbCrLf & "登録しますか？", "重複登録警告",
+                    If VAlreadyListed = 1 Then
+                        Dim duplicateAnswer As DialogResult = System.Windows.Forms.MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & VNamae.Name & vbCrLf & vbCrLf & "登録しますか？", "重複登録警告",
                                      System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question)
-                        If bko1 = Windows.Forms.DialogResult.No Then
+                        If duplicateAnswer = Windows.Forms.DialogResult.No Then
                             ' After one No, every remaining file in this drop is skipped, whether
                             ' it is a duplicate or not. Rows already added in this drop stay.
                             VKoma2 = 2
@@ -132,15 +132,15 @@ Partial Public Class Form5
             VRen1 = ""
             ' For a dropped folder the name comes from its parent. Dropping C:\A\B gives "A", the
             ' same folder as for a file dropped from inside B.
-            Vdefo2 = d1.Parent.Name
-            If TextBox1.Text <> "" And TextBox1.Text <> "※必ずご記入ください" And TextBox1.Text <> Vdefo2 Then
-                Dim bko3 As DialogResult = System.Windows.Forms.MessageBox.Show("フォルダー名をお客様名にしますか？" & vbCrLf & vbCrLf & "フォルダー名：" & Vdefo2, "フォルダー名⇒ファイル名",
+            VFolderName = d1.Parent.Name
+            If TextBox1.Text <> "" And TextBox1.Text <> "※必ずご記入ください" And TextBox1.Text <> VFolderName Then
+                Dim nameAnswer As DialogResult = System.Windows.Forms.MessageBox.Show("フォルダー名をお客様名にしますか？" & vbCrLf & vbCrLf & "フォルダー名：" & VFolderName, "フォルダー名⇒ファイル名",
                                      System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question)
-                If bko3 = Windows.Forms.DialogResult.Yes Then
-                    TextBox1.Text = Vdefo2
+                If nameAnswer = Windows.Forms.DialogResult.Yes Then
+                    TextBox1.Text = VFolderName
                 End If
             Else
-                TextBox1.Text = Vdefo2
+                TextBox1.Text = VFolderName
             End If
             VKoma2 = 0
             VKoma3 = 0
@@ -155,17 +155,17 @@ Partial Public Class Form5
             VKoma2 = 0
             For Each filename1 As String In System.IO.Directory.GetFiles(VDropfile1(0), "*.*", IO.SearchOption.AllDirectories)
                 VNamae = New System.IO.FileInfo(filename1)
-                VHuruku = 0
+                VAlreadyListed = 0
                 If VKoma2 = 0 Then
-                    For j As Integer = 0 To VDataGridView1.Rows.Count - 1
-                        If VNamae.Name = VDataGridView1.Item(2, j).Value Then
-                            VHuruku = 1
+                    For j As Integer = 0 To VSlotGrid.Rows.Count - 1
+                        If VNamae.Name = VSlotGrid.Item(2, j).Value Then
+                            VAlreadyListed = 1
                         End If
                     Next
-                    If VHuruku = 1 Then
-                        Dim bko2 As DialogResult = System.Windows.Forms.MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & VNamae.Name & vbCrLf & vbCrLf & "登録しますか？", "重複登録警告",
+                    If VAlreadyListed = 1 Then
+                        Dim duplicateAnswer As DialogResult = System.Windows.Forms.MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & VNamae.Name & vbCrLf & vbCrLf & "登録しますか？", "重複登録警告",
                                      System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question)
-                        If bko2 = Windows.Forms.DialogResult.No Then
+                        If duplicateAnswer = Windows.Forms.DialogResult.No Then
                             VKoma2 = 2
                             Continue For
                         Else
@@ -200,7 +200,7 @@ Partial Public Class Form5
         VButton(2) = Button301
         VButton(3) = Button401
         Dim VDataGridView(3) As DataGridView
-        Dim VDataGridView1 As DataGridView
+        Dim VSlotGrid As DataGridView
         VDataGridView(0) = DataGridView1
         VDataGridView(1) = DataGridView21
         VDataGridView(2) = DataGridView31
@@ -211,7 +211,7 @@ Partial Public Class Form5
         VLable(2) = Label12
         VLable(3) = Label13
         Dim VSelect As Integer = 0
-        Dim VCount As Integer = 0
+        Dim VAlreadyListed As Integer = 0
         Dim filename1() As String
         Dim VNamae As FileInfo
         If sender.Equals(Button101) Then
@@ -236,22 +236,22 @@ Partial Public Class Form5
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             filename1 = OpenFileDialog1.FileNames()
-            VDataGridView1 = VDataGridView(VSelect)
+            VSlotGrid = VDataGridView(VSelect)
             Dim VKoma2 As Integer = 0
             If Not Directory.Exists(filename1(0)) Then
                 For i As Integer = 0 To filename1.Length - 1 Step 1
                     VNamae = New System.IO.FileInfo(filename1(i))
-                    VCount = 0
+                    VAlreadyListed = 0
                     If VKoma2 = 0 Then
-                        For j As Integer = 0 To VDataGridView1.Rows.Count - 1
-                            If VNamae.Name = VDataGridView1.Item(2, j).Value Then
-                                VCount = 1
+                        For j As Integer = 0 To VSlotGrid.Rows.Count - 1
+                            If VNamae.Name = VSlotGrid.Item(2, j).Value Then
+                                VAlreadyListed = 1
                             End If
                         Next
-                        If VCount = 1 Then
-                            Dim bko3 As DialogResult = System.Windows.Forms.MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & VNamae.Name & vbCrLf & vbCrLf & "登録しますか？", "重複登録警告",
+                        If VAlreadyListed = 1 Then
+                            Dim duplicateAnswer As DialogResult = System.Windows.Forms.MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & VNamae.Name & vbCrLf & vbCrLf & "登録しますか？", "重複登録警告",
                                          System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question)
-                            If bko3 = Windows.Forms.DialogResult.No Then
+                            If duplicateAnswer = Windows.Forms.DialogResult.No Then
                                 VKoma2 = 2
                                 Continue For
                             Else
@@ -264,7 +264,7 @@ Partial Public Class Form5
 
                     If VNamae.Extension.ToLower = ".jpg" Or VNamae.Extension.ToLower = ".jpeg" Or VNamae.Extension.ToLower = ".tif" Or VNamae.Extension.ToLower = ".tiff" Or VNamae.Extension.ToLower = ".bmp" Or VNamae.Extension.ToLower = ".psd" Or VNamae.Extension.ToLower = ".raw" Or VNamae.Extension.ToLower = ".gif" Then
                         Application.DoEvents()
-                        VCount = 0
+                        VAlreadyListed = 0
                         VDataGridView(VSelect).Rows.Add(True, "Emp", VNamae.Name, filename1(i), VNamae.Directory.Name)
                         Application.DoEvents()
                     End If
