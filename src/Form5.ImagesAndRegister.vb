@@ -285,9 +285,9 @@ Partial Public Class Form5
         Label4.Visible = False
         ' Button7 stays disabled while the submit runs. Every exit path turns it back on.
         Button7.Enabled = False
-        Dim bko1 As DialogResult = System.Windows.Forms.MessageBox.Show("登録しますか？", "登録確認",
+        Dim registerAnswer As DialogResult = System.Windows.Forms.MessageBox.Show("登録しますか？", "登録確認",
                                     System.Windows.Forms.MessageBoxButtons.OKCancel, System.Windows.Forms.MessageBoxIcon.Information)
-        If bko1 = Windows.Forms.DialogResult.Cancel Then
+        If registerAnswer = Windows.Forms.DialogResult.Cancel Then
             Button7.Enabled = True
             Exit Sub
         End If
@@ -337,13 +337,13 @@ Partial Public Class Form5
         VField(3) = DataGridView41.Rows.Count
 
         Dim VSum As Integer = 0
-        Dim VArband5 As String = "C:" & "/" & "Zalrivik_Album" & "/" & "ordercount.csv"
+        Dim VOrderCountFile As String = "C:" & "/" & "Zalrivik_Album" & "/" & "ordercount.csv"
         If RichTextBox1.Text = "" Then
             RichTextBox1.BackColor = System.Drawing.Color.Yellow
-            Dim bkp1 As DialogResult = System.Windows.Forms.MessageBox.Show("備考に記載がありません。" & vbCrLf &
+            Dim notesAnswer As DialogResult = System.Windows.Forms.MessageBox.Show("備考に記載がありません。" & vbCrLf &
                                         "このまま処理を続けますか？", "備考欄記入有無",
                                     System.Windows.Forms.MessageBoxButtons.OKCancel, System.Windows.Forms.MessageBoxIcon.Question)
-            If bkp1 = Windows.Forms.DialogResult.Cancel Then
+            If notesAnswer = Windows.Forms.DialogResult.Cancel Then
                 Button7.Enabled = True
                 Exit Sub
             End If
@@ -353,7 +353,7 @@ Partial Public Class Form5
             Try
                 ' Saves the counter file to the local path, overwriting any existing copy, with a
                 ' 10000 ms connection timeout and no progress UI.
-                My.Computer.Network.DownloadFile(serverftp2 & "Count/" & "ordercount.csv", VArband5, serverftp3, serverftp4, False, 10000, True)
+                My.Computer.Network.DownloadFile(serverftp2 & "Count/" & "ordercount.csv", VOrderCountFile, serverftp3, serverftp4, False, 10000, True)
             Catch ex As System.Exception
                 VSum += 1
                 ' The loop retries at once with no wait. The eleventh failure asks: Retry starts
@@ -405,8 +405,8 @@ Partial Public Class Form5
                 End If
             End If
         Next
-        Dim J1(3) As String
-        J1(0) = "Ａ" : J1(1) = "Ｂ" : J1(2) = "Ｃ" : J1(3) = "Ｄ"
+        Dim slotLetters(3) As String
+        slotLetters(0) = "Ａ" : slotLetters(1) = "Ｂ" : slotLetters(2) = "Ｃ" : slotLetters(3) = "Ｄ"
         Dim VKub2, VYou1, VOut1 As String
         Dim VKub1 As Integer
         ' Even a single failure in slot D adds 4, so any value above 3 means at least one check
@@ -429,7 +429,7 @@ Partial Public Class Form5
                     ' The digit holds the slot index plus one, so digit 3 selects index 2, which
                     ' is shown as "Ｃ".
                     VKub1 = Val(VYou1) - 1
-                    VOut1 = VOut1 + J1(VKub1) + " "
+                    VOut1 = VOut1 + slotLetters(VKub1) + " "
                 End If
             Next
             VOut1 = VOut1 + "の設定を確認してください。" & vbCrLf & "ページ数や色、数量が選択されていない場合があります。"
