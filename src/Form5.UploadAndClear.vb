@@ -9,8 +9,8 @@ Partial Public Class Form5
 
     Private Sub upload2(ByVal oo As Integer)
         Dim now1 As Date = Now
-        Dim LoginZENTAI As String
-        LoginZENTAI = now1.ToString("yyyyMMdd_") & OrderCount.ToString("0000")
+        Dim orderId As String
+        orderId = now1.ToString("yyyyMMdd_") & OrderCount.ToString("0000")
         Dim DataGridView() As DataGridView = {DataGridView1, DataGridView21, DataGridView31, DataGridView41}
         Dim max_koma() As Integer = {DataGridView1.Rows.Count, DataGridView21.Rows.Count, DataGridView31.Rows.Count, DataGridView41.Rows.Count}
         Dim kom() As Label = {Label10, Label11, Label12, Label13}
@@ -18,7 +18,7 @@ Partial Public Class Form5
         Dim xx As Integer
         xx = 0
         Dim ImagePATH1 As String = ""
-        Dim ImagePATH5 As String = "C:/Zalrivik_Album/SL/" & LoginZENTAI
+        Dim ImagePATH5 As String = "C:/Zalrivik_Album/SL/" & orderId
         Dim ImagePATH9 As String = ""
         Dim now2 As Date = Now
         Dim ImagehenP(3) As String
@@ -134,8 +134,8 @@ Partial Public Class Form5
 
     Private Sub upload1()
         Dim now1 As Date = Now
-        Dim LoginZENTAI As String
-        LoginZENTAI = now1.ToString("yyyyMMdd_") & OrderCount.ToString("0000")
+        Dim orderId As String
+        orderId = now1.ToString("yyyyMMdd_") & OrderCount.ToString("0000")
         Dim DataGridView() As DataGridView = {DataGridView1, DataGridView21, DataGridView31, DataGridView41}
         Dim max_koma() As Integer = {DataGridView1.Rows.Count, DataGridView21.Rows.Count, DataGridView31.Rows.Count, DataGridView41.Rows.Count}
         Dim kom() As Label = {Label10, Label11, Label12, Label13}
@@ -147,7 +147,7 @@ Partial Public Class Form5
         Dim member_dir2 As String = serverftp2 & "order/" & ID_PW
         Dim ImagePATH As String = ""
         Dim ImagePATH1 As String = ""
-        Dim ImagePATH5 As String = ""
+        Dim imageInfo As String = ""
         Using sw1 As StreamWriter = New StreamWriter(kenshou1, False, Encoding.GetEncoding("Shift_JIS"))
         Dim i As Integer
         For i = 0 To 3
@@ -160,17 +160,17 @@ Partial Public Class Form5
                     ImagePATH1 = DataGridView(i)(3, j).Value
                     Dim FI As New FileInfo(ImagePATH1)
                     R2 = FI.Extension
-                    ImagePATH = member_dir2 & "/" & LoginZENTAI & "_" & i.ToString & "-" & j.ToString & R2
+                    ImagePATH = member_dir2 & "/" & orderId & "_" & i.ToString & "-" & j.ToString & R2
                     Call uploadMain(ImagePATH1, ImagePATH)
                     sw1.WriteLine(ImagePATH)
-                    ImagePATH5 = ImagePATH5 + i.ToString + "-" + j.ToString + R2 + "," + DataGridView(i)(2, j).Value + vbCrLf
+                    imageInfo = imageInfo + i.ToString + "-" + j.ToString + R2 + "," + DataGridView(i)(2, j).Value + vbCrLf
                 Next
                 Button(i).Text = "アップロード終了"
             End If
         Next
         Dim ImagePATH3 As String = "C:/Zalrivik_Album/image_info.csv"
         Dim sw As StreamWriter = New StreamWriter(ImagePATH3, False, Encoding.GetEncoding("Shift_JIS"))
-        sw.Write(ImagePATH5)
+        sw.Write(imageInfo)
         sw.Close()
         ImagePATH1 = serverftp2 & ID_PW & "/" & OrderCount.ToString("0000") & "_image_info.csv"
         Call uploadMain(ImagePATH3, ImagePATH1)
