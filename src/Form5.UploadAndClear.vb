@@ -408,13 +408,13 @@ Partial Public Class Form5
             g = 3
         End If
 
-        Dim comb1() As ComboBox = {ComboBox1, ComboBox4, ComboBox7, ComboBox10}
-        Dim comb2() As ComboBox = {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
+        Dim albumBoxes() As ComboBox = {ComboBox1, ComboBox4, ComboBox7, ComboBox10}
+        Dim colorBoxes() As ComboBox = {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
         Dim KOMA() As NumericUpDown = {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
-        comb2(g).Items.Clear()
-        If comb1(g).Text = "" Then comb1(g).Text = "アルバム選択"
-        If comb1(g).Text <> "アルバム選択" Then
-            Dim Ain As String = comb1(g).SelectedItem.ToString
+        colorBoxes(g).Items.Clear()
+        If albumBoxes(g).Text = "" Then albumBoxes(g).Text = "アルバム選択"
+        If albumBoxes(g).Text <> "アルバム選択" Then
+            Dim Ain As String = albumBoxes(g).SelectedItem.ToString
             Dim msg As String = ""
             If ALITMColor.ContainsKey(Ain) Then
                 msg = ALITMColor(Ain)
@@ -423,14 +423,14 @@ Partial Public Class Form5
                     Dim values As String() = msg.Split("/"c)
                     Dim k As Integer
                     For k = 0 To values.Length - 1
-                        comb2(g).Items.Add(values(k))
+                        colorBoxes(g).Items.Add(values(k))
                     Next
                 End If
             End If
-            comb2(g).Text = "色選択"
+            colorBoxes(g).Text = "色選択"
             If g = 0 Then KOMA(g).Value = 1
         Else
-            comb2(g).Text = "色選択"
+            colorBoxes(g).Text = "色選択"
         End If
         Call EnableC()
     End Sub
@@ -448,10 +448,10 @@ Partial Public Class Form5
         If sender.Equals(ComboBox12) Then
             g = 3
         End If
-        Dim comb1() As ComboBox = {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
-        Dim comb2() As ComboBox = {ComboBox1, ComboBox4, ComboBox7, ComboBox10}
-        If comb2(g).Text <> "アルバム選択" Then comb1(g).BackColor = Color.White
-        If comb2(g).Text = "" Then comb2(g).SelectedItem = "アルバム選択"
+        Dim colorBoxes() As ComboBox = {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
+        Dim albumBoxes() As ComboBox = {ComboBox1, ComboBox4, ComboBox7, ComboBox10}
+        If albumBoxes(g).Text <> "アルバム選択" Then colorBoxes(g).BackColor = Color.White
+        If albumBoxes(g).Text = "" Then albumBoxes(g).SelectedItem = "アルバム選択"
     End Sub
     Private Sub 設定ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Button1.Click
         OPE2 = 3
