@@ -8,12 +8,12 @@ Partial Public Class Form5
     Friend WithEvents Button6 As System.Windows.Forms.Button
 
     ''' <summary>
-    ''' Ties row Num's quantity to the next row. ComB and ComC hold the album and colour boxes of
+    ''' Ties row Num's quantity to the next row. NextAlbum and NextColor hold the album and colour boxes of
     ''' rows 2 to 4, so index Num there means row Num+1.
     ''' </summary>
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged, NumericUpDown2.ValueChanged, NumericUpDown3.ValueChanged
-        Dim ComB() As ComboBox = {ComboBox4, ComboBox7, ComboBox10}
-        Dim ComC() As ComboBox = {ComboBox6, ComboBox9, ComboBox12}
+        Dim NextAlbum() As ComboBox = {ComboBox4, ComboBox7, ComboBox10}
+        Dim NextColor() As ComboBox = {ComboBox6, ComboBox9, ComboBox12}
 
         Dim Num As Integer = 0
         Dim NumU() As NumericUpDown = {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
@@ -31,13 +31,13 @@ Partial Public Class Form5
         ' A positive quantity opens the next row's colour and quantity only once that row has an
         ' album. Otherwise they are reset to the placeholder and zero, then locked.
         If NumU(Num).Value > 0 Then
-            If ComB(Num).Text = "アルバム選択" Then
-                ComC(Num).Text = "色選択"
+            If NextAlbum(Num).Text = "アルバム選択" Then
+                NextColor(Num).Text = "色選択"
                 NumU(Num + 1).Value = 0
-                ComC(Num).Enabled = False
+                NextColor(Num).Enabled = False
                 NumU(Num + 1).Enabled = False
             Else
-                ComC(Num).Enabled = True
+                NextColor(Num).Enabled = True
                 NumU(Num + 1).Enabled = True
             End If
         Else
