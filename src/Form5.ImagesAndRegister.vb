@@ -59,7 +59,7 @@ Partial Public Class Form5
         Dim VDropfile1() As String
         VDropfile1 = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
         VSlotGrid = VDataGridView(VSelect)
-        Dim VKoma2 As Integer = 0
+        Dim VDuplicateChoice As Integer = 0
         Dim VKoma3 As Integer = 0
         Dim VFolderName As String = ""
         Dim VAlreadyListed As Integer = 0
@@ -86,7 +86,7 @@ Partial Public Class Form5
             For i As Integer = 0 To VDropfile1.Length - 1
                 VNamae = New System.IO.FileInfo(VDropfile1(i))
                 VAlreadyListed = 0
-                If VKoma2 = 0 Then
+                If VDuplicateChoice = 0 Then
                     For j As Integer = 0 To VSlotGrid.Rows.Count - 1
                         ' Only file names are compared, not paths, and under Option Compare Text
                         ' the match ignores case. Rows added earlier in the same drop also count.
@@ -100,15 +100,15 @@ Partial Public Class Form5
                         If duplicateAnswer = Windows.Forms.DialogResult.No Then
                             ' After one No, every remaining file in this drop is skipped, whether
                             ' it is a duplicate or not. Rows already added in this drop stay.
-                            VKoma2 = 2
+                            VDuplicateChoice = 2
                             Continue For
                         Else
                             ' After one Yes, the duplicate check is not run again for the rest of
                             ' this drop.
-                            VKoma2 = 1
+                            VDuplicateChoice = 1
                         End If
                     End If
-                ElseIf VKoma2 = 2 Then
+                ElseIf VDuplicateChoice = 2 Then
                     Continue For
                 End If
                 ' The duplicate prompt above runs before this filter, so a file with another
@@ -142,21 +142,21 @@ Partial Public Class Form5
             Else
                 TextBox1.Text = VFolderName
             End If
-            VKoma2 = 0
+            VDuplicateChoice = 0
             VKoma3 = 0
             ' Searches every subfolder of the dropped folder.
             For Each filename1 As String In System.IO.Directory.GetFiles(VDropfile1(0), "*.*", IO.SearchOption.AllDirectories)
                 VNamae = New System.IO.FileInfo(filename1)
                 If VNamae.Extension.ToLower = ".jpg" Or VNamae.Extension.ToLower = ".jpeg" Or VNamae.Extension.ToLower = ".tif" Or VNamae.Extension.ToLower = ".tiff" Or VNamae.Extension.ToLower = ".bmp" Or VNamae.Extension.ToLower = ".psd" Or VNamae.Extension.ToLower = ".raw" Or VNamae.Extension.ToLower = ".gif" Then
-                    VKoma2 = VKoma2 + 1
+                    VDuplicateChoice = VDuplicateChoice + 1
                 End If
             Next
-            VKoma3 = VKoma2
-            VKoma2 = 0
+            VKoma3 = VDuplicateChoice
+            VDuplicateChoice = 0
             For Each filename1 As String In System.IO.Directory.GetFiles(VDropfile1(0), "*.*", IO.SearchOption.AllDirectories)
                 VNamae = New System.IO.FileInfo(filename1)
                 VAlreadyListed = 0
-                If VKoma2 = 0 Then
+                If VDuplicateChoice = 0 Then
                     For j As Integer = 0 To VSlotGrid.Rows.Count - 1
                         If VNamae.Name = VSlotGrid.Item(2, j).Value Then
                             VAlreadyListed = 1
@@ -166,13 +166,13 @@ Partial Public Class Form5
                         Dim duplicateAnswer As DialogResult = System.Windows.Forms.MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & VNamae.Name & vbCrLf & vbCrLf & "登録しますか？", "重複登録警告",
                                      System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question)
                         If duplicateAnswer = Windows.Forms.DialogResult.No Then
-                            VKoma2 = 2
+                            VDuplicateChoice = 2
                             Continue For
                         Else
-                            VKoma2 = 1
+                            VDuplicateChoice = 1
                         End If
                     End If
-                ElseIf VKoma2 = 2 Then
+                ElseIf VDuplicateChoice = 2 Then
                     Continue For
                 End If
                 If VNamae.Extension.ToLower = ".jpg" Or VNamae.Extension.ToLower = ".jpeg" Or VNamae.Extension.ToLower = ".tif" Or VNamae.Extension.ToLower = ".tiff" Or VNamae.Extension.ToLower = ".bmp" Or VNamae.Extension.ToLower = ".psd" Or VNamae.Extension.ToLower = ".raw" Or VNamae.Extension.ToLower = ".gif" Then
@@ -237,12 +237,12 @@ Partial Public Class Form5
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             filename1 = OpenFileDialog1.FileNames()
             VSlotGrid = VDataGridView(VSelect)
-            Dim VKoma2 As Integer = 0
+            Dim VDuplicateChoice As Integer = 0
             If Not Directory.Exists(filename1(0)) Then
                 For i As Integer = 0 To filename1.Length - 1 Step 1
                     VNamae = New System.IO.FileInfo(filename1(i))
                     VAlreadyListed = 0
-                    If VKoma2 = 0 Then
+                    If VDuplicateChoice = 0 Then
                         For j As Integer = 0 To VSlotGrid.Rows.Count - 1
                             If VNamae.Name = VSlotGrid.Item(2, j).Value Then
                                 VAlreadyListed = 1
@@ -252,13 +252,13 @@ Partial Public Class Form5
                             Dim duplicateAnswer As DialogResult = System.Windows.Forms.MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & VNamae.Name & vbCrLf & vbCrLf & "登録しますか？", "重複登録警告",
                                          System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question)
                             If duplicateAnswer = Windows.Forms.DialogResult.No Then
-                                VKoma2 = 2
+                                VDuplicateChoice = 2
                                 Continue For
                             Else
-                                VKoma2 = 1
+                                VDuplicateChoice = 1
                             End If
                         End If
-                    ElseIf VKoma2 = 2 Then
+                    ElseIf VDuplicateChoice = 2 Then
                         Continue For
                     End If
 
