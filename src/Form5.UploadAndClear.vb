@@ -415,12 +415,12 @@ Partial Public Class Form5
         If albumBoxes(g).Text = "" Then albumBoxes(g).Text = "アルバム選択"
         If albumBoxes(g).Text <> "アルバム選択" Then
             Dim Ain As String = albumBoxes(g).SelectedItem.ToString
-            Dim msg As String = ""
+            Dim colorList As String = ""
             If ALITMColor.ContainsKey(Ain) Then
-                msg = ALITMColor(Ain)
-                If msg <> "" Then
-                    msg = msg.Replace("／", "/")
-                    Dim values As String() = msg.Split("/"c)
+                colorList = ALITMColor(Ain)
+                If colorList <> "" Then
+                    colorList = colorList.Replace("／", "/")
+                    Dim values As String() = colorList.Split("/"c)
                     Dim k As Integer
                     For k = 0 To values.Length - 1
                         colorBoxes(g).Items.Add(values(k))
