@@ -135,8 +135,6 @@ Partial Public Class Form5
         ComboBox10.Text = "アルバム選択"
         Dim KOKAI As Boolean = False
         Dim Settei As String = ""
-        Dim KanriNo As String = ""
-        Dim PSD As String = ""
         ALITMName.Clear()
         ' Reads indices 0 to 99999, so the second dimension of ALITM1 must hold at least 100000
         ' entries or this throws IndexOutOfRangeException.
@@ -147,8 +145,6 @@ Partial Public Class Form5
             KOKAI = CBool(ALITM1(0, i2))
             If KOKAI = True Then
                 Settei = ALITM1(2, i2)
-                KanriNo = ALITM1(4, i2)
-                PSD = ALITM1(5, i2)
                 ' Only the first row with a given setting name adds it, so later duplicates never
                 ' appear twice in a selector.
                 If ALITMName.ContainsKey(Settei) = False Then
