@@ -54,13 +54,10 @@ Partial Public Class Form5
             VSelect = 3
         End If
         Dim VNamae As FileInfo
-        Dim Vdefo1 As String = ""
-        Dim VRen1 As String
         Dim VDropfile1() As String
         VDropfile1 = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
         VSlotGrid = VDataGridView(VSelect)
         Dim VDuplicateChoice As Integer = 0
-        Dim VKoma3 As Integer = 0
         Dim VFolderName As String = ""
         Dim VAlreadyListed As Integer = 0
         ' Only the first dropped item decides between file mode and folder mode. In folder mode
@@ -129,7 +126,6 @@ Partial Public Class Form5
             Application.DoEvents()
         Else
             Dim d1 As New System.IO.DirectoryInfo(VDropfile1(0))
-            VRen1 = ""
             ' For a dropped folder the name comes from its parent. Dropping C:\A\B gives "A", the
             ' same folder as for a file dropped from inside B.
             VFolderName = d1.Parent.Name
@@ -143,7 +139,6 @@ Partial Public Class Form5
                 TextBox1.Text = VFolderName
             End If
             VDuplicateChoice = 0
-            VKoma3 = 0
             ' Searches every subfolder of the dropped folder.
             For Each filename1 As String In System.IO.Directory.GetFiles(VDropfile1(0), "*.*", IO.SearchOption.AllDirectories)
                 VNamae = New System.IO.FileInfo(filename1)
@@ -151,7 +146,6 @@ Partial Public Class Form5
                     VDuplicateChoice = VDuplicateChoice + 1
                 End If
             Next
-            VKoma3 = VDuplicateChoice
             VDuplicateChoice = 0
             For Each filename1 As String In System.IO.Directory.GetFiles(VDropfile1(0), "*.*", IO.SearchOption.AllDirectories)
                 VNamae = New System.IO.FileInfo(filename1)
@@ -176,8 +170,6 @@ Partial Public Class Form5
                     Continue For
                 End If
                 If VNamae.Extension.ToLower = ".jpg" Or VNamae.Extension.ToLower = ".jpeg" Or VNamae.Extension.ToLower = ".tif" Or VNamae.Extension.ToLower = ".tiff" Or VNamae.Extension.ToLower = ".bmp" Or VNamae.Extension.ToLower = ".psd" Or VNamae.Extension.ToLower = ".raw" Or VNamae.Extension.ToLower = ".gif" Then
-                    Vdefo1 = VNamae.DirectoryName
-                    VRen1 = Vdefo1.Replace(VDropfile1(0), VNamae.Directory.Name)
                     VDataGridView(VSelect).Rows.Add(True, "Emp", VNamae.Name, filename1, VNamae.Directory.Name)
 
                 End If
@@ -295,11 +287,9 @@ Partial Public Class Form5
 
         Application.DoEvents()
         Dim VSyori As Integer = 0
-        Dim VButtonText As String = "発注"
         ' Button3 submits with mode 0 and Button1 with mode 1. Any other sender also gets 0.
         If sender.Equals(Button3) Then
             VSyori = 0
-            VButtonText = "登録"
         End If
         If sender.Equals(Button1) Then
             VSyori = 1
