@@ -14,17 +14,13 @@ Partial Public Class Form5
         Dim DataGridView() As DataGridView = {DataGridView1, DataGridView21, DataGridView31, DataGridView41}
         Dim max_koma() As Integer = {DataGridView1.Rows.Count, DataGridView21.Rows.Count, DataGridView31.Rows.Count, DataGridView41.Rows.Count}
         Dim kom() As Label = {Label10, Label11, Label12, Label13}
-        Dim R1, R2, R4 As String
-        Dim xx As Integer
-        xx = 0
+        Dim R4 As String
         Dim ImagePATH1 As String = ""
         Dim ImagePATH5 As String = "C:/Zalrivik_Album/SL/" & orderId
         Dim ImagePATH9 As String = ""
         Dim now2 As Date = Now
         Dim ImagehenP(3) As String
         Dim rirekih As String = ""
-        R1 = RichTextBox1.Text
-        xx = 0
         ReDim rireki1(26)
         Dim i As Integer
         For i = 0 To 3
@@ -40,7 +36,6 @@ Partial Public Class Form5
                     ImagePATH1 = DataGridView(i)(3, j).Value
                     Dim FI As New FileInfo(ImagePATH1)
                     ImagehenP(i) = ImagehenP(i) & "*" & ImagePATH1
-                    R2 = FI.Extension
                     ImagehenP(i) = ImagehenP(i) + "*" + FI.Name + "*" + DataGridView(i)(4, j).Value
                 Next
                 rireki1(21 + i) = ImagehenP(i)
@@ -140,8 +135,6 @@ Partial Public Class Form5
         Dim max_koma() As Integer = {DataGridView1.Rows.Count, DataGridView21.Rows.Count, DataGridView31.Rows.Count, DataGridView41.Rows.Count}
         Dim kom() As Label = {Label10, Label11, Label12, Label13}
         Dim R2, R3, R4 As String
-        Dim xx As Integer
-        xx = 0
         Dim Button() As Button = {Button101, Button201, Button301, Button401}
         Dim ID_PW As String = LoginID & "_" & LoginPW
         Dim member_dir2 As String = serverftp2 & "order/" & ID_PW
