@@ -241,9 +241,9 @@ Partial Public Class Dialog2
         Dim checki As Boolean
 
         Dim dtate3(,) As String
-        Dim neko As Integer
-        Dim ineko As Integer
-        Dim nyanko As Integer
+        Dim rowIndex As Integer
+        Dim columnIndex As Integer
+        Dim keptIndex As Integer
         etype1 = 0
         c = 0
         Dim RowTheme() As System.Drawing.Color = {Color.White, Color.LightGray}
@@ -297,12 +297,12 @@ Partial Public Class Dialog2
                     checki = False
                     etype1 = c
                     c = 0
-                    For neko = 0 To hozonstr1 - 1
-                        If neko < etype1 Then
-                            checki = CBool(checkmod.Item(0, neko).Value)
-                            dtate3(0, neko) = checki
-                            For ineko = 1 To 26
-                                dtate3(ineko, neko) = checkmod.Item(ineko, neko).Value
+                    For rowIndex = 0 To hozonstr1 - 1
+                        If rowIndex < etype1 Then
+                            checki = CBool(checkmod.Item(0, rowIndex).Value)
+                            dtate3(0, rowIndex) = checki
+                            For columnIndex = 1 To 26
+                                dtate3(columnIndex, rowIndex) = checkmod.Item(columnIndex, rowIndex).Value
 
                             Next
                             c += 1
@@ -310,13 +310,13 @@ Partial Public Class Dialog2
 
                     Next
                     checkmod.Rows.Clear()
-                    For nyanko = 0 To c - 1
-                        If nyanko < NumericUpDown1.Value Then
+                    For keptIndex = 0 To c - 1
+                        If keptIndex < NumericUpDown1.Value Then
 
-                            If Deleteyo.ContainsKey(dtate3(3, nyanko)) = False Then
-                                Deleteyo.Add(dtate3(3, nyanko), LoginID & "_" & LoginPW)
+                            If Deleteyo.ContainsKey(dtate3(3, keptIndex)) = False Then
+                                Deleteyo.Add(dtate3(3, keptIndex), LoginID & "_" & LoginPW)
                             End If
-                            checkmod.Rows.Add(CBool(dtate3(0, nyanko)), dtate3(1, nyanko), dtate3(2, nyanko), dtate3(3, nyanko), dtate3(4, nyanko), dtate3(5, nyanko), dtate3(6, nyanko), dtate3(7, nyanko), dtate3(8, nyanko), dtate3(9, nyanko), dtate3(10, nyanko), dtate3(11, nyanko), dtate3(12, nyanko), dtate3(13, nyanko), dtate3(14, nyanko), dtate3(15, nyanko), dtate3(16, nyanko), dtate3(17, nyanko), dtate3(18, nyanko), dtate3(19, nyanko), dtate3(20, nyanko), dtate3(21, nyanko), dtate3(22, nyanko), dtate3(23, nyanko), dtate3(24, nyanko), dtate3(25, nyanko), dtate3(26, nyanko))
+                            checkmod.Rows.Add(CBool(dtate3(0, keptIndex)), dtate3(1, keptIndex), dtate3(2, keptIndex), dtate3(3, keptIndex), dtate3(4, keptIndex), dtate3(5, keptIndex), dtate3(6, keptIndex), dtate3(7, keptIndex), dtate3(8, keptIndex), dtate3(9, keptIndex), dtate3(10, keptIndex), dtate3(11, keptIndex), dtate3(12, keptIndex), dtate3(13, keptIndex), dtate3(14, keptIndex), dtate3(15, keptIndex), dtate3(16, keptIndex), dtate3(17, keptIndex), dtate3(18, keptIndex), dtate3(19, keptIndex), dtate3(20, keptIndex), dtate3(21, keptIndex), dtate3(22, keptIndex), dtate3(23, keptIndex), dtate3(24, keptIndex), dtate3(25, keptIndex), dtate3(26, keptIndex))
                         End If
                     Next
 
