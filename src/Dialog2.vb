@@ -44,7 +44,6 @@ Partial Public Class Dialog2
         Dim hozon1 As String = ""
         Dim myFileInfo As FileInfo
         Dim cnt1 As Integer = 0
-        Dim dares As DialogResult
         Dim i As Integer
         Dim i1 As Integer
         If File.Exists(pas1) Then
@@ -76,8 +75,7 @@ Partial Public Class Dialog2
             Else
                 cnt1 += 1
                 If cnt1 >= 5 Then
-                    dares = MessageBox.Show("履歴データを保存できません。", "保存不能エラー", MessageBoxButtons.RetryCancel, MessageBoxIcon.Error)
-                    If dares = DialogResult.Retry Then
+                    If MessageBox.Show("履歴データを保存できません。", "保存不能エラー", MessageBoxButtons.RetryCancel, MessageBoxIcon.Error) = DialogResult.Retry Then
                         cnt1 = 0
                     Else
                         Try
