@@ -236,7 +236,6 @@ Partial Public Class Dialog2
         Dim Fpass1, Mpass1 As String
         Dim myFileInfo As FileInfo
         Dim c As Integer
-        Dim checki As Boolean
 
         Dim dtate3(,) As String
         Dim rowIndex As Integer
@@ -244,7 +243,6 @@ Partial Public Class Dialog2
         Dim keptIndex As Integer
         etype1 = 0
         c = 0
-        Dim RowTheme() As System.Drawing.Color = {Color.White, Color.LightGray}
         flag2 = False
         Fpass1 = ""
         Do
@@ -292,13 +290,11 @@ Partial Public Class Dialog2
                     checkmod.Sort(Column2, System.ComponentModel.ListSortDirection.Descending)
                     ReDim dtate3(26, c - 1)
 
-                    checki = False
                     etype1 = c
                     c = 0
                     For rowIndex = 0 To hozonstr1 - 1
                         If rowIndex < etype1 Then
-                            checki = CBool(checkmod.Item(0, rowIndex).Value)
-                            dtate3(0, rowIndex) = checki
+                            dtate3(0, rowIndex) = CBool(checkmod.Item(0, rowIndex).Value)
                             For columnIndex = 1 To 26
                                 dtate3(columnIndex, rowIndex) = checkmod.Item(columnIndex, rowIndex).Value
 
