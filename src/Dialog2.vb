@@ -227,7 +227,7 @@ Partial Public Class Dialog2
     End Sub
     Private Sub sakuhyo()
         Dim flag2 As Boolean
-        Dim hozonstr1 As Integer = My.Settings.HozonlistK
+        Dim keepLimit As Integer = My.Settings.HozonlistK
         Dim checkmod As DataGridView = DataGridView1
         checkmod.Rows.Clear()
         Dim drt() As String
@@ -237,7 +237,7 @@ Partial Public Class Dialog2
         Dim myFileInfo As FileInfo
         Dim c As Integer
 
-        Dim dtate3(,) As String
+        Dim keptRows(,) As String
         Dim rowIndex As Integer
         Dim columnIndex As Integer
         Dim keptIndex As Integer
@@ -288,15 +288,15 @@ Partial Public Class Dialog2
                     parser.Dispose()
 
                     checkmod.Sort(Column2, System.ComponentModel.ListSortDirection.Descending)
-                    ReDim dtate3(26, c - 1)
+                    ReDim keptRows(26, c - 1)
 
                     etype1 = c
                     c = 0
-                    For rowIndex = 0 To hozonstr1 - 1
+                    For rowIndex = 0 To keepLimit - 1
                         If rowIndex < etype1 Then
-                            dtate3(0, rowIndex) = CBool(checkmod.Item(0, rowIndex).Value)
+                            keptRows(0, rowIndex) = CBool(checkmod.Item(0, rowIndex).Value)
                             For columnIndex = 1 To 26
-                                dtate3(columnIndex, rowIndex) = checkmod.Item(columnIndex, rowIndex).Value
+                                keptRows(columnIndex, rowIndex) = checkmod.Item(columnIndex, rowIndex).Value
 
                             Next
                             c += 1
@@ -307,10 +307,10 @@ Partial Public Class Dialog2
                     For keptIndex = 0 To c - 1
                         If keptIndex < NumericUpDown1.Value Then
 
-                            If Deleteyo.ContainsKey(dtate3(3, keptIndex)) = False Then
-                                Deleteyo.Add(dtate3(3, keptIndex), LoginID & "_" & LoginPW)
+                            If Deleteyo.ContainsKey(keptRows(3, keptIndex)) = False Then
+                                Deleteyo.Add(keptRows(3, keptIndex), LoginID & "_" & LoginPW)
                             End If
-                            checkmod.Rows.Add(CBool(dtate3(0, keptIndex)), dtate3(1, keptIndex), dtate3(2, keptIndex), dtate3(3, keptIndex), dtate3(4, keptIndex), dtate3(5, keptIndex), dtate3(6, keptIndex), dtate3(7, keptIndex), dtate3(8, keptIndex), dtate3(9, keptIndex), dtate3(10, keptIndex), dtate3(11, keptIndex), dtate3(12, keptIndex), dtate3(13, keptIndex), dtate3(14, keptIndex), dtate3(15, keptIndex), dtate3(16, keptIndex), dtate3(17, keptIndex), dtate3(18, keptIndex), dtate3(19, keptIndex), dtate3(20, keptIndex), dtate3(21, keptIndex), dtate3(22, keptIndex), dtate3(23, keptIndex), dtate3(24, keptIndex), dtate3(25, keptIndex), dtate3(26, keptIndex))
+                            checkmod.Rows.Add(CBool(keptRows(0, keptIndex)), keptRows(1, keptIndex), keptRows(2, keptIndex), keptRows(3, keptIndex), keptRows(4, keptIndex), keptRows(5, keptIndex), keptRows(6, keptIndex), keptRows(7, keptIndex), keptRows(8, keptIndex), keptRows(9, keptIndex), keptRows(10, keptIndex), keptRows(11, keptIndex), keptRows(12, keptIndex), keptRows(13, keptIndex), keptRows(14, keptIndex), keptRows(15, keptIndex), keptRows(16, keptIndex), keptRows(17, keptIndex), keptRows(18, keptIndex), keptRows(19, keptIndex), keptRows(20, keptIndex), keptRows(21, keptIndex), keptRows(22, keptIndex), keptRows(23, keptIndex), keptRows(24, keptIndex), keptRows(25, keptIndex), keptRows(26, keptIndex))
                         End If
                     Next
 
