@@ -17,11 +17,8 @@ Partial Public Class Dialog2
     Private Sub irotuke()
 
         Dim b As Boolean
-        Dim tomari As Boolean
-        Dim IROZOUYO As Color()
         Dim IROZOUYO2 As Color()
         Dim dt2 As DataGridView
-        IROZOUYO = {Color.White, Color.LightGray}
         IROZOUYO2 = {Color.Black, Color.White}
         dt2 = Me.DataGridView1
 
