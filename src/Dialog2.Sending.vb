@@ -30,7 +30,7 @@ Partial Public Class Dialog2
 
         Dim i, bcount As Integer
         Dim infiles(), w1, w2, w5, w6, w7, w8, w9, w10, w11, w12 As String
-        Dim w14, w15 As String
+        Dim w15 As String
         Dim sw As StreamWriter
         Dim ngurl As String
         ngurl = serverftp + "galnetor_deletelistout.cgi"
@@ -42,10 +42,9 @@ Partial Public Class Dialog2
             .Text = "注文データアップロード開始：" + Now.ToString("yyyy/MM/dd")
             .AppendText(vbCrLf + "注文番号データダウンロード開始：" + Now.ToString("yyyy/MM/dd HH/mm/ss"))
             dlg.Add("pdir1", "Count")
-            Dim arr As Byte()
             Dim downloadcount As Integer
             Try
-                arr = wc.UploadValues(ngurl, dlg)
+                wc.UploadValues(ngurl, dlg)
             Catch ex As Exception
                 .AppendText(vbCrLf + "注文番号データダウンロード不良：" + Now.ToString("HH/mm/ss"))
                 wc.Dispose()
@@ -290,8 +289,7 @@ Partial Public Class Dialog2
                             w10 = w10.Replace("/", "")
                             w10 = w10.Replace(":", "")
                             w10 = w10.Replace(" ", "")
-                            Dim fi As New System.IO.FileInfo(w2)
-                            w13 = fi.Extension.ToLower()
+                            w13 = New System.IO.FileInfo(w2).Extension.ToLower()
 
                             w8 = infiles(baita + 1)
                             If UBound(infiles) >= baita + 2 Then
@@ -402,7 +400,6 @@ FF1:
 
                 Application.DoEvents()
 
-                w14 = "注文番号：" + DataGridView1(3, i).Value + " ご注文確認メール"
                 w15 = w11
 
                 w11 = w12 + vbCrLf + w11 + vbCrLf + Mailfooter1
