@@ -207,7 +207,7 @@ Partial Public Class Dialog2
         w1 = ""
         Dim sr As StreamReader
         Dim tw As StreamWriter
-        Dim baita As Integer
+        Dim fieldIndex As Integer
 
         'メールヘッダーフッター取得
         sr = New StreamReader("C:/Zalrivik_Album/files/mailheader", System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -261,10 +261,10 @@ Partial Public Class Dialog2
 
                         ProgressBar1.Maximum = infiles.Length - 1
                         ProgressBar2.Maximum = infiles.Length - 1
-                        For baita = 1 To infiles.Length - 1 Step 3
+                        For fieldIndex = 1 To infiles.Length - 1 Step 3
 
-                            ProgressBar1.Value = baita
-                            ProgressBar2.Value = baita
+                            ProgressBar1.Value = fieldIndex
+                            ProgressBar2.Value = fieldIndex
                             Application.DoEvents()
                             If CancelBoo = True Then
 
@@ -283,17 +283,17 @@ Partial Public Class Dialog2
                                 GoTo SK1
                             End If
 
-                            w2 = infiles(baita)
-                            w11 = w11 + vbCrLf + "○" + infiles(baita + 1)
+                            w2 = infiles(fieldIndex)
+                            w11 = w11 + vbCrLf + "○" + infiles(fieldIndex + 1)
                             w10 = DataGridView1(2, i).Value
                             w10 = w10.Replace("/", "")
                             w10 = w10.Replace(":", "")
                             w10 = w10.Replace(" ", "")
                             w13 = New System.IO.FileInfo(w2).Extension.ToLower()
 
-                            w8 = infiles(baita + 1)
-                            If UBound(infiles) >= baita + 2 Then
-                                w9 = infiles(baita + 2)
+                            w8 = infiles(fieldIndex + 1)
+                            If UBound(infiles) >= fieldIndex + 2 Then
+                                w9 = infiles(fieldIndex + 2)
                             Else
                                 w9 = ""
                             End If
