@@ -217,7 +217,7 @@ Partial Public Class Dialog2
 
                     Else
                         Form8.Close()
-                        Dim rt As System.Windows.Forms.DialogResult = System.Windows.Forms.MessageBox.Show( _
+                        System.Windows.Forms.MessageBox.Show( _
                             "該当のデータがありません。" & vbNewLine & "この注文の詳細は表示できません。", "表示エラー", _
                             System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
                     End If
@@ -310,9 +310,7 @@ Partial Public Class Dialog2
         Dim parser As TextFieldParser
         Dim fname As String
         Dim errcheck As Integer = 0
-        Dim Kcounter As Integer
         Dim field() As String
-        Dim loopcount As Integer = 0
         Dim TLeft As String = ""
         fname = "C:/Zalrivik_Album/infomation"
 
@@ -324,11 +322,8 @@ Partial Public Class Dialog2
         Dim susumu As String
         Dim urlw As String
         urlw = "" & serverftp & "info/fotoever_deletelistout.cgi"
-        Dim koko As String
         Dim Yakaruguwa() As String
-        Dim Susumuw() As String
         Dim DNmeisaiA() As String
-        Dim loginputA() As String
         Dim TRI As String = ""
 
 
@@ -357,7 +352,6 @@ Partial Public Class Dialog2
         Dim countermax As Integer
         countermax = 0
 
-        Dim err1 As String = ""
         Do While True
 
             Try
@@ -383,7 +377,6 @@ Partial Public Class Dialog2
             Exit Do
 
         Loop
-        Dim TLeft3 As String = ""
 
         parser = New TextFieldParser(dnload, System.Text.Encoding.GetEncoding("Shift_JIS"))
 
@@ -479,7 +472,6 @@ Partial Public Class Dialog2
         parser.Dispose()
         If watashi1 = 1 Then MsgBox("予期せぬエラーが発生しました。")
         errcheck = 0
-        loopcount = 0
 
     End Sub
 
@@ -489,7 +481,6 @@ Partial Public Class Dialog2
         Timer1.Enabled = False
         Call timer_enable()
 
-        Dim oku As String = "" & LoginID & "_" & LoginPW
         Dim torikomu As String = "C:/Zalrivik_Album/SL/check.ini"
         Dim SAKI As String = "" & serverftp2 & "order/" & LoginID & "_" & LoginPW & "/index.html"
         Dim counter1 As Integer = 0
@@ -512,9 +503,6 @@ Partial Public Class Dialog2
 
         Loop
 
-        Dim fname As String
-        Dim checkm As String = ""
-        fname = "C:/Zalrivik_Album/注文履歴_" & oku & ".csv"
         RichTextBox1.AppendText(vbNewLine & "受注情報を受信開始" & Now.ToString("MM/dd HH:mm:ss"))
         RichTextBox1.ScrollToCaret()
         Call koshin()
@@ -699,8 +687,7 @@ Partial Public Class Dialog2
                 Next
 
                 If TairAlea = 0 Then
-                    Dim result2 As System.Windows.Forms.DialogResult = _
-                        System.Windows.Forms.MessageBox.Show("注文が選択されていません。再注文する注文を☑してください。", _
+                    System.Windows.Forms.MessageBox.Show("注文が選択されていません。再注文する注文を☑してください。", _
                         "再注文選択", System.Windows.Forms.MessageBoxButtons.OK, _
                         System.Windows.Forms.MessageBoxIcon.Error)
                     Timer1.Enabled = True
