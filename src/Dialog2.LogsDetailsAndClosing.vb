@@ -332,8 +332,7 @@ Partial Public Class Dialog2
         Dim UploadResult() As Byte
         dnload = "" & fname & "/output" & LoginID & "_" & LoginPW & ".csv"
 
-        TRI = LoginID & "_" & LoginPW
-        postData.Add("pdir1", TRI)  '記号化ID＆PWでログイン
+        postData.Add("pdir1", LoginID & "_" & LoginPW)  '記号化ID＆PWでログイン
 
         Try
             ' This POST has the server prepare the listing file that is downloaded next. Any
