@@ -322,9 +322,9 @@ Partial Public Class Dialog2
         Dim susumu As String
         Dim urlw As String
         urlw = "" & serverftp & "info/fotoever_deletelistout.cgi"
-        Dim Yakaruguwa() As String
+        Dim nameParts() As String
         Dim DNmeisaiA() As String
-        Dim TRI As String = ""
+        Dim prefix As String = ""
 
 
         Dim postData As New Specialized.NameValueCollection()
@@ -408,20 +408,20 @@ Partial Public Class Dialog2
                 susumu = "" & serverftp2 & "info/" & LoginID & "_" & LoginPW & "/" & field(0)
 
 
-                Yakaruguwa = field(0).Split("_")
+                nameParts = field(0).Split("_")
 
                 ' A three-part name such as x_No.1234_y.txt carries the order number in part 1 and
                 ' the local file prefix in part 2. The prefix is put first in the saved name so
                 ' that CellClick finds "No.1234" at index 1 after splitting on "_".
-                If Yakaruguwa.Length = 3 Then
+                If nameParts.Length = 3 Then
 
-                    If OdNo = Yakaruguwa(1).Replace("No.", "") Then
-                        TRI = Yakaruguwa(2).Replace(".txt", "")
+                    If OdNo = nameParts(1).Replace("No.", "") Then
+                        prefix = nameParts(2).Replace(".txt", "")
 
                         errcheck = 0
                         Do While True
                             Try
-                                My.Computer.Network.DownloadFile(susumu, "" & fname & "/" & TRI & "_" & Yakaruguwa(1) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                                My.Computer.Network.DownloadFile(susumu, "" & fname & "/" & prefix & "_" & nameParts(1) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                             Catch ex As Exception
                                 ' Each detail file gets 10 retries. A file that still fails sets
                                 ' watashi1 = 1, and the failure is shown once the listing is read.
@@ -435,15 +435,15 @@ Partial Public Class Dialog2
                         Loop
 
                     End If
-                ElseIf Yakaruguwa.Length = 2 And field(0) <> "fotoever_deletelistout.cgi" Then
+                ElseIf nameParts.Length = 2 And field(0) <> "fotoever_deletelistout.cgi" Then
 
-                    DNmeisaiA = Yakaruguwa(1).Split(" ")
+                    DNmeisaiA = nameParts(1).Split(" ")
                     If OdNo = DNmeisaiA(0).Replace("No.", "") Then
-                        TRI = DNmeisaiA(1).Replace(".txt", "")
+                        prefix = DNmeisaiA(1).Replace(".txt", "")
                         errcheck = 0
                         Do While True
                             Try
-                                My.Computer.Network.DownloadFile(susumu, "" & fname & "/" & TRI & "_" & DNmeisaiA(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                                My.Computer.Network.DownloadFile(susumu, "" & fname & "/" & prefix & "_" & DNmeisaiA(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                             Catch ex As Exception
                                 errcheck = errcheck + 1
 
