@@ -115,7 +115,7 @@ Partial Public Class Dialog2
 
 
         Dim i As Integer
-        Dim Bnji As String = ""
+        Dim cellText As String = ""
         Dim NRptNo As String = ""
         Dim SidW As String = ""
         Dim Sakuban As Integer = 0
@@ -140,9 +140,9 @@ Partial Public Class Dialog2
                     CancelBoo = False
                     Form8.Show()
                     watashi1 = 0
-                    Bnji = .Item(3, Rindex).Value
+                    cellText = .Item(3, Rindex).Value
 
-                    Call listoutdata(Bnji)
+                    Call listoutdata(cellText)
 
                     If watashi1 = 1 Then
                         Timer1.Enabled = True
@@ -178,7 +178,7 @@ Partial Public Class Dialog2
                                 ' "1234". Only those four characters are compared with the order
                                 ' number.
                                 NRptNo = Mid(work(1), 4, 4)
-                                If NRptNo = Bnji Then
+                                If NRptNo = cellText Then
                                     ' ReDim Messg(0) above leaves one slot, so the first match
                                     ' fills index 0 and each later match grows the array by one.
                                     If Sakuban > UBound(Messg) Then
@@ -245,11 +245,11 @@ Partial Public Class Dialog2
                 End If
 
                 If NhantenW > 0 Then
-                    Bnji = .Item(NhantenW - 2, Rindex).Value
+                    cellText = .Item(NhantenW - 2, Rindex).Value
                     ' "---" marks an empty item slot, and no dialog is shown for it.
-                    If Bnji <> "---" Then
+                    If cellText <> "---" Then
 
-                        Dialog5.Label1.Text = Bnji
+                        Dialog5.Label1.Text = cellText
                         NRptNo = .Item(NhantenW, Rindex).Value
                         ' The quantity cell text must convert to Integer. The value must also lie
                         ' within Dialog5.NumericUpDown1's Minimum and Maximum, or assigning it
@@ -259,8 +259,8 @@ Partial Public Class Dialog2
 
                         If NRptNo <> "---" Then
 
-                            If ALITMColor.ContainsKey(Bnji) Then
-                                SidW = ALITMColor(Bnji)
+                            If ALITMColor.ContainsKey(cellText) Then
+                                SidW = ALITMColor(cellText)
                                 If SidW <> "" Then
                                     ' Full-width slashes are turned into ASCII ones so that both
                                     ' kinds split the colour list.
