@@ -44,10 +44,10 @@ Partial Public Class Dialog2
         Dim aname As String = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
         Dim serversaki As String = "" & serverftp2 & "log/log_" & LoginID & "_" & LoginPW & ".csv" 'ファイルのアップロード先
 
-        Dim form As RichTextBox = M1_Dialog1.RichTextBox1
+        Dim noticeBox As RichTextBox = M1_Dialog1.RichTextBox1
         RichTextBox1.AppendText(vbNewLine & "注文履歴ファイル情報NEWを送信" & Now.ToString("MM/dd HH:mm:ss"))
         RichTextBox1.ScrollToCaret()
-        form.AppendText(vbNewLine & "注文履歴ファイル情報を送信：" & Now.ToString("HH/mm/ss"))
+        noticeBox.AppendText(vbNewLine & "注文履歴ファイル情報を送信：" & Now.ToString("HH/mm/ss"))
         Fwatashi = 0
 
         ' The NEW copy below is sent only after the log copy has succeeded. Each failure stops the
@@ -57,25 +57,25 @@ Partial Public Class Dialog2
         If Fwatashi = 1 Then
             RichTextBox1.AppendText(vbNewLine & "注文履歴のアップロードに失敗しました。log:713" & Now.ToString("MM/dd HH:mm:ss"))
             RichTextBox1.ScrollToCaret()
-            form.AppendText(vbNewLine & "アップロード不良：" & Now.ToString("HH/mm/ss"))
+            noticeBox.AppendText(vbNewLine & "アップロード不良：" & Now.ToString("HH/mm/ss"))
             Exit Sub
         Else
-            form.AppendText("　⇒　アップロード成功")
+            noticeBox.AppendText("　⇒　アップロード成功")
         End If
 
         Fwatashi = 0
         serversaki = "" & serverftp2 & "NEW/log_" & LoginID & "_" & LoginPW & ".csv" 'ファイルのアップロード先
-        form.AppendText(vbNewLine & "注文履歴ファイル情報NEWを送信：" & Now.ToString("HH/mm/ss"))
+        noticeBox.AppendText(vbNewLine & "注文履歴ファイル情報NEWを送信：" & Now.ToString("HH/mm/ss"))
         Fwatashi = 0
         uploadMain(aname, serversaki)
 
         If Fwatashi = 1 Then
             RichTextBox1.AppendText(vbNewLine & "注文履歴のアップロードに失敗しました。log:723" & Now.ToString("MM/dd HH:mm:ss"))
             RichTextBox1.ScrollToCaret()
-            form.AppendText(vbNewLine & "アップロード不良：" & Now.ToString("HH/mm/ss"))
+            noticeBox.AppendText(vbNewLine & "アップロード不良：" & Now.ToString("HH/mm/ss"))
             Exit Sub
         Else
-            form.AppendText("　⇒　アップロード成功")
+            noticeBox.AppendText("　⇒　アップロード成功")
         End If
         Fwatashi = 0
 
