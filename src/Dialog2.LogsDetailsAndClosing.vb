@@ -530,10 +530,10 @@ Partial Public Class Dialog2
         ' The OFF status is written and uploaded only while Label3 is hidden.
         If Label3.Visible = False Then
             Dim fnameslog As String
-            Dim Toutyaku As String
+            Dim serverPath As String
             Dim onoff As String = ""
             fnameslog = "C:/Zalrivik_Album/log/onoff_" & LoginID & "_" & LoginPW & ".csv"
-            Toutyaku = "" & serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
+            serverPath = "" & serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
             onoff = "OFF"
             Dim stw As IO.StreamWriter
             stw = New IO.StreamWriter(fnameslog, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -542,7 +542,7 @@ Partial Public Class Dialog2
             counter = 0
             Do While True
                 Fwatashi = 0
-                Call uploadMain(fnameslog, Toutyaku)
+                Call uploadMain(fnameslog, serverPath)
                 If Fwatashi <> 1 Then Exit Do
 
                 ' counter runs from 0 to 11, so up to 12 uploads are tried, 10 ms apart. After
@@ -586,10 +586,10 @@ Partial Public Class Dialog2
         End If
 
         Dim fnameslog As String
-        Dim Toutyaku As String
+        Dim serverPath As String
         Dim onoff As String = ""
         fnameslog = "C:/Zalrivik_Album/log/onoff_" & LoginID & "_" & LoginPW & ".csv"
-        Toutyaku = "" & serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
+        serverPath = "" & serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
         onoff = "OFF"
         Dim stw As IO.StreamWriter
         stw = New IO.StreamWriter(fnameslog, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -599,7 +599,7 @@ Partial Public Class Dialog2
 
         Do While True
             Fwatashi = 0
-            Call uploadMain(fnameslog, Toutyaku)
+            Call uploadMain(fnameslog, serverPath)
             If Fwatashi <> 1 Then Exit Do
             ' Same 12-attempt limit as on closing. Button4 and Enabler(True) below run even when
             ' every attempt fails.
