@@ -670,7 +670,7 @@ Partial Public Class Dialog2
         Dim j As Integer
         Dim MAXkazu As Integer
         Dim saiAry(26) As String
-        Dim TairAlea As Integer = 0
+        Dim reorderCount As Integer = 0
         Timer1.Enabled = False
         Call timer_enable()
         With DataGridView1
@@ -682,10 +682,10 @@ Partial Public Class Dialog2
                 Application.DoEvents()
 
                 For i = 0 To MAXkazu
-                    If .Item(0, i).Value = True Then TairAlea = TairAlea + 1
+                    If .Item(0, i).Value = True Then reorderCount = reorderCount + 1
                 Next
 
-                If TairAlea = 0 Then
+                If reorderCount = 0 Then
                     System.Windows.Forms.MessageBox.Show("注文が選択されていません。再注文する注文を☑してください。", _
                         "再注文選択", System.Windows.Forms.MessageBoxButtons.OK, _
                         System.Windows.Forms.MessageBoxIcon.Error)
@@ -694,7 +694,7 @@ Partial Public Class Dialog2
                     Exit Sub
                 End If
 
-                TairAlea = 0
+                reorderCount = 0
                 For i = 0 To MAXkazu
                     ' Rows whose status is "発注待機" are never copied.
                     If .Item(0, i).Value = True And .Item(1, i).Value <> "発注待機" Then
@@ -711,7 +711,7 @@ Partial Public Class Dialog2
                             Exit Sub
                         End If
 
-                        TairAlea = 1
+                        reorderCount = 1
                         ' Column 1 of the copy is replaced by "再注文済", so saiAry(1) is read but not
                         ' used.
                         For j = 1 To 26
@@ -731,7 +731,7 @@ Partial Public Class Dialog2
                     End If
 
                 Next
-                If TairAlea = 1 Then
+                If reorderCount = 1 Then
 
                     Label1.Focus()
 
