@@ -36,12 +36,9 @@ Partial Public Class Dialog2
             timer_enable()
 
             Dim check1, checked1, zen, atta As Integer
-            Dim errornum As Boolean
-            Dim row1 As String(,) = New String(26, 0) {}
 
             check1 = 0
             zen = .Rows.Count - 1
-            errornum = False
 
             If zen > 0 Then
 
@@ -106,13 +103,11 @@ Partial Public Class Dialog2
         timer_enable()
         With DataGridView1
             Dim attan, check1, checked1, zen As Integer
-            Dim errornum As Boolean
 
             Dim sakujo As String(,) = New String(26, 0) {}
 
             check1 = 0
             zen = .Rows.Count - 1
-            errornum = False
 
             If zen > 0 Then
 
@@ -135,8 +130,7 @@ Partial Public Class Dialog2
                     timer_enable()
                     Exit Sub
                 End If
-                Dim mes1 = MessageBox.Show("削除してもよろしいですか？", "削除", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                If mes1 = vbNo Then
+                If MessageBox.Show("削除してもよろしいですか？", "削除", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = vbNo Then
                     Timer1.Enabled = True
                     timer_enable()
                     Exit Sub
@@ -265,10 +259,8 @@ Partial Public Class Dialog2
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
-        Dim kankaku As Integer = 0
         Dim sec As Integer
         Dim keika As TimeSpan = Now - TimerNow1
-        kankaku = keika.TotalMinutes
         sec = keika.TotalSeconds
 
         ' sec is whole seconds since the last refresh. From 52 seconds on, the menu shows a
@@ -303,7 +295,6 @@ Partial Public Class Dialog2
 
 
         Dim id1 As String
-        Dim filename As String = ""
         Dim namae As String = ""
         Dim bango As String = ""
         Dim mytk() As String
@@ -403,8 +394,7 @@ Partial Public Class Dialog2
 
 
             If check1 > 0 Then
-                Dim ss = MessageBox.Show("発注されていない注文が " & check1.ToString & "件あります。" & vbCrLf & "このまま発注画面を閉じますか？", "発注待機あり", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
-                If ss = System.Windows.Forms.DialogResult.No Then Exit Sub
+                If MessageBox.Show("発注されていない注文が " & check1.ToString & "件あります。" & vbCrLf & "このまま発注画面を閉じますか？", "発注待機あり", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.No Then Exit Sub
             End If
 
 
