@@ -35,7 +35,7 @@ Partial Public Class Dialog2
             Timer1.Enabled = False
             timer_enable()
 
-            Dim check1, checked1, zen, atta As Integer
+            Dim check1, checked1, zen, row As Integer
 
             check1 = 0
             zen = .Rows.Count - 1
@@ -47,8 +47,8 @@ Partial Public Class Dialog2
                 Label1.Focus()
                 Application.DoEvents()
 
-                For atta = 0 To zen
-                    If .Item(0, atta).Value = True Then
+                For row = 0 To zen
+                    If .Item(0, row).Value = True Then
                         check1 = check1 + 1
                     End If
                 Next
@@ -102,7 +102,7 @@ Partial Public Class Dialog2
         Timer1.Enabled = False
         timer_enable()
         With DataGridView1
-            Dim attan, check1, checked1, zen As Integer
+            Dim row, check1, checked1, zen As Integer
 
             Dim sakujo As String(,) = New String(26, 0) {}
 
@@ -119,8 +119,8 @@ Partial Public Class Dialog2
                 Application.DoEvents()
 
 
-                For attan = 0 To zen
-                    If .Item(0, attan).Value = True Then
+                For row = 0 To zen
+                    If .Item(0, row).Value = True Then
                         check1 = check1 + 1
                     End If
                 Next
@@ -382,12 +382,12 @@ Partial Public Class Dialog2
         With DataGridView1
             zen = .Rows.Count - 1
             check1 = 0
-            For ato = 0 To zen
+            For row = 0 To zen
 
 
                 ' Counts rows still at 発注待機 so closing can be confirmed. The prompt defaults to
                 ' No.
-                If .Item(1, ato).Value = "発注待機" Then
+                If .Item(1, row).Value = "発注待機" Then
                     check1 = check1 + 1
                 End If
             Next
