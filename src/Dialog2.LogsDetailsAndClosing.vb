@@ -714,7 +714,7 @@ Partial Public Class Dialog2
                         reorderCount = 1
                         ' Column 1 of the copy is replaced by "再注文済", so saiAry(1) is read but not
                         ' used.
-                        For j = 1 To 26
+                        For j = 1 To UBound(saiAry)
                             saiAry(j) = .Item(j, i).Value
                         Next
 

@@ -239,7 +239,7 @@ Partial Public Class Dialog2
                 tw = New StreamWriter(w6, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
                 Dim dd() As Object
                 dd = New Object(3) {"A", "B", "C", "D"}
-                For aa = 0 To 3
+                For aa = 0 To UBound(dd)
                     With Form9.RichTextBox1
                         .AppendText(vbCrLf + " 商品" + dd(aa) + "　発注開始：" + Now.ToString("HH/mm/ss"))
                     End With

@@ -150,7 +150,7 @@ Partial Public Class Dialog2
                             ' per kept row.
                             ReDim Preserve sakujo(26, check1)
                         End If
-                        For k = 1 To 26
+                        For k = 1 To UBound(sakujo, 1)
                             sakujo(k, check1) = .Item(k, checked1).Value
                         Next k
                         check1 = check1 + 1

@@ -295,7 +295,7 @@ Partial Public Class Dialog2
                     For rowIndex = 0 To keepLimit - 1
                         If rowIndex < etype1 Then
                             keptRows(0, rowIndex) = CBool(checkmod.Item(0, rowIndex).Value)
-                            For columnIndex = 1 To 26
+                            For columnIndex = 1 To UBound(keptRows, 1)
                                 keptRows(columnIndex, rowIndex) = checkmod.Item(columnIndex, rowIndex).Value
 
                             Next
