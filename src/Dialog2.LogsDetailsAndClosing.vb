@@ -23,7 +23,7 @@ Partial Public Class Dialog2
         ' The local history file and its server copy share the ID_PW suffix, so each login maps to
         ' its own file.
         Dim aname As String = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
-        Dim serversaki As String = "" & serverftp2 & "log/log_" & LoginID & "_" & LoginPW & ".csv" 'ファイルのアップロード先
+        Dim serversaki As String = serverftp2 & "log/log_" & LoginID & "_" & LoginPW & ".csv" 'ファイルのアップロード先
 
 
         RichTextBox1.ScrollToCaret()
@@ -42,7 +42,7 @@ Partial Public Class Dialog2
 
     Private Sub LogUP2()
         Dim aname As String = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
-        Dim serversaki As String = "" & serverftp2 & "log/log_" & LoginID & "_" & LoginPW & ".csv" 'ファイルのアップロード先
+        Dim serversaki As String = serverftp2 & "log/log_" & LoginID & "_" & LoginPW & ".csv" 'ファイルのアップロード先
 
         Dim noticeBox As RichTextBox = M1_Dialog1.RichTextBox1
         RichTextBox1.AppendText(vbNewLine & "注文履歴ファイル情報NEWを送信" & Now.ToString("MM/dd HH:mm:ss"))
@@ -64,7 +64,7 @@ Partial Public Class Dialog2
         End If
 
         Fwatashi = 0
-        serversaki = "" & serverftp2 & "NEW/log_" & LoginID & "_" & LoginPW & ".csv" 'ファイルのアップロード先
+        serversaki = serverftp2 & "NEW/log_" & LoginID & "_" & LoginPW & ".csv" 'ファイルのアップロード先
         noticeBox.AppendText(vbNewLine & "注文履歴ファイル情報NEWを送信：" & Now.ToString("HH/mm/ss"))
         Fwatashi = 0
         uploadMain(aname, serversaki)
@@ -321,7 +321,7 @@ Partial Public Class Dialog2
         Dim dnload As String
         Dim susumu As String
         Dim urlw As String
-        urlw = "" & serverftp & "info/fotoever_deletelistout.cgi"
+        urlw = serverftp & "info/fotoever_deletelistout.cgi"
         Dim nameParts() As String
         Dim DNmeisaiA() As String
         Dim prefix As String = ""
@@ -330,7 +330,7 @@ Partial Public Class Dialog2
         Dim postData As New Specialized.NameValueCollection()
         Dim wc As New WebClient()
         Dim UploadResult() As Byte
-        dnload = "" & fname & "/output" & LoginID & "_" & LoginPW & ".csv"
+        dnload = fname & "/output" & LoginID & "_" & LoginPW & ".csv"
 
         postData.Add("pdir1", LoginID & "_" & LoginPW)  '記号化ID＆PWでログイン
 
@@ -354,7 +354,7 @@ Partial Public Class Dialog2
         Do While True
 
             Try
-                My.Computer.Network.DownloadFile("" & serverftp2 & "info/output_" & LoginID & "_" & LoginPW & ".csv", dnload, "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                My.Computer.Network.DownloadFile(serverftp2 & "info/output_" & LoginID & "_" & LoginPW & ".csv", dnload, "FTP_USER", "FTP_PASSWORD", False, 1000, True)
 
             Catch ex As Exception
                 countermax = countermax + 1
@@ -405,7 +405,7 @@ Partial Public Class Dialog2
 
             If TLeft = field(0) Then
 
-                susumu = "" & serverftp2 & "info/" & LoginID & "_" & LoginPW & "/" & field(0)
+                susumu = serverftp2 & "info/" & LoginID & "_" & LoginPW & "/" & field(0)
 
 
                 nameParts = field(0).Split("_")
@@ -421,7 +421,7 @@ Partial Public Class Dialog2
                         errcheck = 0
                         Do While True
                             Try
-                                My.Computer.Network.DownloadFile(susumu, "" & fname & "/" & prefix & "_" & nameParts(1) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                                My.Computer.Network.DownloadFile(susumu, fname & "/" & prefix & "_" & nameParts(1) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                             Catch ex As Exception
                                 ' Each detail file gets 10 retries. A file that still fails sets
                                 ' watashi1 = 1, and the failure is shown once the listing is read.
@@ -443,7 +443,7 @@ Partial Public Class Dialog2
                         errcheck = 0
                         Do While True
                             Try
-                                My.Computer.Network.DownloadFile(susumu, "" & fname & "/" & prefix & "_" & DNmeisaiA(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                                My.Computer.Network.DownloadFile(susumu, fname & "/" & prefix & "_" & DNmeisaiA(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                             Catch ex As Exception
                                 errcheck = errcheck + 1
 
@@ -481,7 +481,7 @@ Partial Public Class Dialog2
         Call timer_enable()
 
         Dim torikomu As String = "C:/Zalrivik_Album/SL/check.ini"
-        Dim SAKI As String = "" & serverftp2 & "order/" & LoginID & "_" & LoginPW & "/index.html"
+        Dim SAKI As String = serverftp2 & "order/" & LoginID & "_" & LoginPW & "/index.html"
         Dim counter1 As Integer = 0
         Do While True
             Try
@@ -533,7 +533,7 @@ Partial Public Class Dialog2
             Dim serverPath As String
             Dim onoff As String = ""
             fnameslog = "C:/Zalrivik_Album/log/onoff_" & LoginID & "_" & LoginPW & ".csv"
-            serverPath = "" & serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
+            serverPath = serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
             onoff = "OFF"
             Dim stw As IO.StreamWriter
             stw = New IO.StreamWriter(fnameslog, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -589,7 +589,7 @@ Partial Public Class Dialog2
         Dim serverPath As String
         Dim onoff As String = ""
         fnameslog = "C:/Zalrivik_Album/log/onoff_" & LoginID & "_" & LoginPW & ".csv"
-        serverPath = "" & serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
+        serverPath = serverftp2 & "log/onoff_" & LoginID & "_" & LoginPW & ".csv"
         onoff = "OFF"
         Dim stw As IO.StreamWriter
         stw = New IO.StreamWriter(fnameslog, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
