@@ -28,7 +28,7 @@ Partial Public Class Dialog2
             AllCnt = .Rows.Count
             Dim bangou As Integer = 0
             edx = 0
-            Dim jikan As String = ""
+            Dim status As String = ""
             Dim IRO As Color = Color.Yellow
             b = False
             For i As Integer = 0 To AllCnt - 1
@@ -40,7 +40,7 @@ Partial Public Class Dialog2
                 edx = 0
                 If dt2(1, i).Value <> "納品済" Then
                     If dt2(1, i).Value = "発注待機" Or dt2(1, i).Value = "再注文" Then
-                        jikan = dt2(1, i).Value
+                        status = dt2(1, i).Value
                         If dt2(1, i).Value = "発注待機" Then
                             IRO = Color.LightPink
                             b = True
@@ -62,77 +62,77 @@ Partial Public Class Dialog2
                         ' cell's own text is used.
                         bangou = Val(dt2(3, i).Value)
                         If Chumonjoukyo.ContainsKey(bangou) Then
-                            jikan = Chumonjoukyo(bangou)
-                            dt2(1, i).Value = jikan
+                            status = Chumonjoukyo(bangou)
+                            dt2(1, i).Value = status
 
                         Else
-                            jikan = dt2(1, i).Value
+                            status = dt2(1, i).Value
                         End If
 
 
                         ' The five-character "エラー確定" test must stay before the three-character
                         ' "エラー" test. Every "エラー確定" status also starts with "エラー" and would
                         ' otherwise show as "受付待機".
-                        If Mid(jikan, 1, 5) = "エラー確定" Then
-                            jikan = "エラー"
+                        If Mid(status, 1, 5) = "エラー確定" Then
+                            status = "エラー"
                             IRO = Color.Red
                             edx = 1
                             b = False
-                        ElseIf Mid(jikan, 1, 3) = "エラー" Then
-                            jikan = "受付待機"
+                        ElseIf Mid(status, 1, 3) = "エラー" Then
+                            status = "受付待機"
                             IRO = Color.YellowGreen
                             b = False
 
                         End If
-                        If jikan = "発注待機" Or jikan = "再注文" Then
+                        If status = "発注待機" Or status = "再注文" Then
                             IRO = Color.LightPink
                             b = True
                         End If
-                        If jikan = "再注文済" Then
+                        If status = "再注文済" Then
                             b = False
                             IRO = Color.Gray
                             edx = 1
                         End If
-                        If jikan = "転送保留" Then
+                        If status = "転送保留" Then
                             IRO = Color.Cyan
                             b = False
-                            jikan = "受付完了"
+                            status = "受付完了"
                         End If
-                        If jikan = "処理済" Then
+                        If status = "処理済" Then
                             IRO = Color.Cyan
                             b = False
-                            jikan = "受付完了"
+                            status = "受付完了"
                         End If
-                        If jikan = "受注" Then
+                        If status = "受注" Then
                             IRO = Color.Cyan
                             b = False
-                            jikan = "受付完了"
+                            status = "受付完了"
                         End If
-                        If jikan = "製本中" Then
-                            b = False
-                            IRO = Color.Cyan
-                        End If
-                        If jikan = "プリント中" Then
+                        If status = "製本中" Then
                             b = False
                             IRO = Color.Cyan
                         End If
-                        If jikan = "発送完了" Then
+                        If status = "プリント中" Then
                             b = False
                             IRO = Color.Cyan
                         End If
-                        If jikan = "納品済" Then
+                        If status = "発送完了" Then
+                            b = False
+                            IRO = Color.Cyan
+                        End If
+                        If status = "納品済" Then
                             b = False
                             IRO = Color.Black
                             edx = 1
                         End If
 
-                        If jikan = "削除" Or jikan = "削除待" Then
-                            jikan = "受付終了"
+                        If status = "削除" Or status = "削除待" Then
+                            status = "受付終了"
                             b = False
                             IRO = Color.White
                         End If
-                        If jikan = "未処理" Then
-                            jikan = "発注済"
+                        If status = "未処理" Then
+                            status = "発注済"
                             b = False
                             IRO = Color.Cyan
                         End If
@@ -140,7 +140,7 @@ Partial Public Class Dialog2
 
                     End If
                 Else
-                    jikan = "納品済"
+                    status = "納品済"
                     b = False
                     IRO = Color.DarkBlue
                     edx = 1
@@ -152,7 +152,7 @@ Partial Public Class Dialog2
                 ' edx picks the text colour from IROZOUYO2: 0 gives black, and 1 gives white for
                 ' the dark backgrounds (red, gray, black, dark blue). It must stay 0 or 1.
                 dt2(1, i).Style.ForeColor = IROZOUYO2(edx)
-                dt2(1, i).Value = jikan
+                dt2(1, i).Value = status
 
 
 
