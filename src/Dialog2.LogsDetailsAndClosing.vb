@@ -117,9 +117,9 @@ Partial Public Class Dialog2
         Dim i As Integer
         Dim cellText As String = ""
         Dim NRptNo As String = ""
-        Dim SidW As String = ""
+        Dim colourList As String = ""
         Dim Sakuban As Integer = 0
-        Dim NhantenW As Integer = 0
+        Dim colourColumn As Integer = 0
         ReDim Messg(0)
         Rindex = e.RowIndex
         With DataGridView1
@@ -229,43 +229,43 @@ Partial Public Class Dialog2
                 ' the colour from 8 and the quantity from 9.
                 If e.ColumnIndex = 8 Or e.ColumnIndex = 9 Then
 
-                    NhantenW = 8
+                    colourColumn = 8
                 End If
                 If e.ColumnIndex = 12 Or e.ColumnIndex = 13 Then
 
-                    NhantenW = 12
+                    colourColumn = 12
                 End If
                 If e.ColumnIndex = 16 Or e.ColumnIndex = 17 Then
 
-                    NhantenW = 16
+                    colourColumn = 16
                 End If
                 If e.ColumnIndex = 20 Or e.ColumnIndex = 21 Then
 
-                    NhantenW = 20
+                    colourColumn = 20
                 End If
 
-                If NhantenW > 0 Then
-                    cellText = .Item(NhantenW - 2, Rindex).Value
+                If colourColumn > 0 Then
+                    cellText = .Item(colourColumn - 2, Rindex).Value
                     ' "---" marks an empty item slot, and no dialog is shown for it.
                     If cellText <> "---" Then
 
                         Dialog5.Label1.Text = cellText
-                        NRptNo = .Item(NhantenW, Rindex).Value
+                        NRptNo = .Item(colourColumn, Rindex).Value
                         ' The quantity cell text must convert to Integer. The value must also lie
                         ' within Dialog5.NumericUpDown1's Minimum and Maximum, or assigning it
                         ' throws.
-                        Sakuban = .Item(NhantenW + 1, Rindex).Value
+                        Sakuban = .Item(colourColumn + 1, Rindex).Value
                         Dialog5.ComboBox1.Items.Clear()
 
                         If NRptNo <> "---" Then
 
                             If ALITMColor.ContainsKey(cellText) Then
-                                SidW = ALITMColor(cellText)
-                                If SidW <> "" Then
+                                colourList = ALITMColor(cellText)
+                                If colourList <> "" Then
                                     ' Full-width slashes are turned into ASCII ones so that both
                                     ' kinds split the colour list.
-                                    SidW = SidW.Replace("／", "/")
-                                    Dim s() As String = SidW.Split("/"c)
+                                    colourList = colourList.Replace("／", "/")
+                                    Dim s() As String = colourList.Split("/"c)
                                     For i = 0 To s.Length - 1
                                         Dialog5.ComboBox1.Items.Add(s(i))
                                     Next
@@ -284,8 +284,8 @@ Partial Public Class Dialog2
                         Dialog5.ShowDialog()
 
                         If Dialog5.DialogResult = DialogResult.OK Then
-                            .Item(NhantenW, Rindex).Value = Dialog5.ComboBox1.SelectedItem
-                            .Item(NhantenW + 1, Rindex).Value = Dialog5.NumericUpDown1.Value.ToString
+                            .Item(colourColumn, Rindex).Value = Dialog5.ComboBox1.SelectedItem
+                            .Item(colourColumn + 1, Rindex).Value = Dialog5.NumericUpDown1.Value.ToString
                         End If
 
                         ' koshin runs whether or not the dialog returned OK.
