@@ -323,7 +323,7 @@ Partial Public Class Dialog2
         Dim urlw As String
         urlw = serverftp & "info/fotoever_deletelistout.cgi"
         Dim nameParts() As String
-        Dim DNmeisaiA() As String
+        Dim spaceParts() As String
         Dim prefix As String = ""
 
 
@@ -437,13 +437,13 @@ Partial Public Class Dialog2
                     End If
                 ElseIf nameParts.Length = 2 And field(0) <> "fotoever_deletelistout.cgi" Then
 
-                    DNmeisaiA = nameParts(1).Split(" ")
-                    If OdNo = DNmeisaiA(0).Replace("No.", "") Then
-                        prefix = DNmeisaiA(1).Replace(".txt", "")
+                    spaceParts = nameParts(1).Split(" ")
+                    If OdNo = spaceParts(0).Replace("No.", "") Then
+                        prefix = spaceParts(1).Replace(".txt", "")
                         errcheck = 0
                         Do While True
                             Try
-                                My.Computer.Network.DownloadFile(susumu, fname & "/" & prefix & "_" & DNmeisaiA(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                                My.Computer.Network.DownloadFile(susumu, fname & "/" & prefix & "_" & spaceParts(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                             Catch ex As Exception
                                 errcheck = errcheck + 1
 
