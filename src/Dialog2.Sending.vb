@@ -237,11 +237,11 @@ Partial Public Class Dialog2
                 RichTextBox1.ScrollToCaret()
                 w6 = "C:/Zalrivik_Album/image_info.csv"
                 tw = New StreamWriter(w6, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
-                Dim dd() As Object
-                dd = New Object(3) {"A", "B", "C", "D"}
-                For aa = 0 To UBound(dd)
+                Dim slotLetters() As Object
+                slotLetters = New Object(3) {"A", "B", "C", "D"}
+                For aa = 0 To UBound(slotLetters)
                     With Form9.RichTextBox1
-                        .AppendText(vbCrLf + " 商品" + dd(aa) + "　発注開始：" + Now.ToString("HH/mm/ss"))
+                        .AppendText(vbCrLf + " 商品" + slotLetters(aa) + "　発注開始：" + Now.ToString("HH/mm/ss"))
                     End With
                     w1 = DataGridView1(23 + aa, i).Value
 
