@@ -319,7 +319,7 @@ Partial Public Class Dialog2
             System.IO.Directory.CreateDirectory(fname)
         End If
         Dim dnload As String
-        Dim susumu As String
+        Dim detailPath As String
         Dim urlw As String
         urlw = serverftp & "info/fotoever_deletelistout.cgi"
         Dim nameParts() As String
@@ -405,7 +405,7 @@ Partial Public Class Dialog2
 
             If TLeft = field(0) Then
 
-                susumu = serverftp2 & "info/" & LoginID & "_" & LoginPW & "/" & field(0)
+                detailPath = serverftp2 & "info/" & LoginID & "_" & LoginPW & "/" & field(0)
 
 
                 nameParts = field(0).Split("_")
@@ -421,7 +421,7 @@ Partial Public Class Dialog2
                         errcheck = 0
                         Do While True
                             Try
-                                My.Computer.Network.DownloadFile(susumu, fname & "/" & prefix & "_" & nameParts(1) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                                My.Computer.Network.DownloadFile(detailPath, fname & "/" & prefix & "_" & nameParts(1) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                             Catch ex As Exception
                                 ' Each detail file gets 10 retries. A file that still fails sets
                                 ' watashi1 = 1, and the failure is shown once the listing is read.
@@ -443,7 +443,7 @@ Partial Public Class Dialog2
                         errcheck = 0
                         Do While True
                             Try
-                                My.Computer.Network.DownloadFile(susumu, fname & "/" & prefix & "_" & spaceParts(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
+                                My.Computer.Network.DownloadFile(detailPath, fname & "/" & prefix & "_" & spaceParts(0) & "_" & LoginID & "_" & LoginPW & ".txt", "FTP_USER", "FTP_PASSWORD", False, 1000, True)
                             Catch ex As Exception
                                 errcheck = errcheck + 1
 
