@@ -34,17 +34,17 @@ Partial Public Class Dialog2
         Dim sw As StreamWriter
         Dim ngurl As String
         ngurl = serverftp + "galnetor_deletelistout.cgi"
-        Dim dlg As New System.Collections.Specialized.NameValueCollection
+        Dim postData As New System.Collections.Specialized.NameValueCollection
         Dim wc As New System.Net.WebClient
         w8 = folderPath + "/outfilelist.csv"
         w1 = ""
         With Form9.RichTextBox1
             .Text = "注文データアップロード開始：" + Now.ToString("yyyy/MM/dd")
             .AppendText(vbCrLf + "注文番号データダウンロード開始：" + Now.ToString("yyyy/MM/dd HH/mm/ss"))
-            dlg.Add("pdir1", "Count")
+            postData.Add("pdir1", "Count")
             Dim downloadcount As Integer
             Try
-                wc.UploadValues(ngurl, dlg)
+                wc.UploadValues(ngurl, postData)
             Catch ex As Exception
                 .AppendText(vbCrLf + "注文番号データダウンロード不良：" + Now.ToString("HH/mm/ss"))
                 wc.Dispose()
