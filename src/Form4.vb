@@ -134,7 +134,7 @@ Public Class Form4
 
         Dim Fname3 As String
         Dim Dir1path As String
-        Dim dokkodokko As Windows.Forms.DialogResult
+        Dim folderNameAnswer As Windows.Forms.DialogResult
         Dim juufuku As Integer
         Dim DataGridView1_1 As Windows.Forms.DataGridView
 
@@ -143,10 +143,10 @@ Public Class Form4
         Dim Dname2 As String
         Dim po As Integer
         Dim Dname3 As String
-        Dim dokiko As Windows.Forms.DialogResult
+        Dim parentNameAnswer As Windows.Forms.DialogResult
         Dim fomo3 As String
         Dim po2 As Integer
-        Dim gozen As Windows.Forms.DialogResult
+        Dim duplicateAnswer As Windows.Forms.DialogResult
         Dim chosuuCount As Integer
 
         Dim fn2 As Integer
@@ -176,9 +176,9 @@ Public Class Form4
             ' The user is asked only when a real name that differs from the folder name is already
             ' typed. An empty box or the placeholder is overwritten without asking.
             If TextBox1.Text <> "" And TextBox1.Text <> "※必ずご記入ください" And TextBox1.Text <> Dname2 Then
-                dokiko = MessageBox.Show("フォルダー名をお客様名にしますか？" & vbCrLf & vbCrLf & _
+                parentNameAnswer = MessageBox.Show("フォルダー名をお客様名にしますか？" & vbCrLf & vbCrLf & _
                                          "フォルダー名：" & Dname2, "フォルダー名⇒ファイル名", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                If dokiko = Windows.Forms.DialogResult.Yes Then
+                If parentNameAnswer = Windows.Forms.DialogResult.Yes Then
                     TextBox1.Text = Dname2
                 End If
             Else
@@ -200,10 +200,10 @@ Public Class Form4
                         End If
                     Next
                     If chosuuCount = 1 Then
-                        gozen = MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & _
+                        duplicateAnswer = MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & _
                                                 KakuchoName2.Name & vbCrLf & vbCrLf & _
                                                 "登録しますか？", "重複登録警告", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                        If gozen = Windows.Forms.DialogResult.No Then
+                        If duplicateAnswer = Windows.Forms.DialogResult.No Then
                             juufuku = 2
                             Continue For
                         Else
@@ -247,9 +247,9 @@ Public Class Form4
             Dir1path = ""
             Dname2 = dir1.Name.ToString                                 'フォルダーの名前
             If TextBox1.Text <> "" And TextBox1.Text <> "※必ずご記入ください" And TextBox1.Text <> Dname2 Then
-                dokkodokko = MessageBox.Show("フォルダー名をお客様名にしますか？" & vbCrLf & vbCrLf & _
+                folderNameAnswer = MessageBox.Show("フォルダー名をお客様名にしますか？" & vbCrLf & vbCrLf & _
                                          "フォルダー名：" & Dname2, "フォルダー名⇒ファイル名", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                If dokkodokko = Windows.Forms.DialogResult.Yes Then
+                If folderNameAnswer = Windows.Forms.DialogResult.Yes Then
                     TextBox1.Text = Dname2
                 End If
             Else
@@ -289,10 +289,10 @@ Public Class Form4
                         End If
                     Next
                     If chosuuCount = 1 Then
-                        gozen = MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & _
+                        duplicateAnswer = MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & _
                                                 KakuchoName2.Name & vbCrLf & vbCrLf & _
                                                 "登録しますか？", "重複登録警告", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                        If gozen = Windows.Forms.DialogResult.No Then
+                        If duplicateAnswer = Windows.Forms.DialogResult.No Then
                             juufuku = 2
                             Continue For
                         Else
@@ -343,7 +343,7 @@ Public Class Form4
         Dim DataGridView1_1 As Windows.Forms.DataGridView
         Dim chosuu As Integer
         Dim chosuuCount As Integer
-        Dim gozen As Windows.Forms.DialogResult
+        Dim duplicateAnswer As Windows.Forms.DialogResult
         Dim fi As String
         Dim fn2 As Integer
         Dim fn3 As Integer
@@ -381,10 +381,10 @@ Public Class Form4
                             End If
                         Next
                         If chosuuCount = 1 Then
-                            gozen = MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & _
+                            duplicateAnswer = MessageBox.Show("同じファイル名のファイルを登録済です。" & vbCrLf & vbCrLf & _
                                                     KakuchoName2.Name & vbCrLf & vbCrLf & _
                                                     "登録しますか？", "重複登録警告", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                            If gozen = Windows.Forms.DialogResult.No Then
+                            If duplicateAnswer = Windows.Forms.DialogResult.No Then
                                 juufuku = 2
                                 Continue For
                             Else
@@ -429,7 +429,7 @@ Public Class Form4
         Dim chosuu As Integer
         Dim juuzof1 As Integer
         Dim csvfile2 As String
-        Dim kai As Windows.Forms.DialogResult
+        Dim registerAnswer As Windows.Forms.DialogResult
         Dim LRLR() As String
         Dim MojiB As String
         Dim comb As Integer
@@ -440,8 +440,8 @@ Public Class Form4
 
         Label4.Visible = False
         Button7.Enabled = False
-        kai = MessageBox.Show("登録しますか？", "登録確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
-        If kai = Windows.Forms.DialogResult.Cancel Then
+        registerAnswer = MessageBox.Show("登録しますか？", "登録確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
+        If registerAnswer = Windows.Forms.DialogResult.Cancel Then
             Button7.Enabled = True
             Exit Sub
         End If
