@@ -423,14 +423,14 @@ Public Class Form4
         '登録ボタン
         Dim Buttons1() As Button
         Dim ComboBoxes1() As ComboBox
-        Dim Comboes2() As ComboBox
+        Dim ComboBoxes2() As ComboBox
         Dim DataGridViews1() As DataGridView
         Dim numdown1() As NumericUpDown
         Dim chosuu As Integer
         Dim juuzof1 As Integer
         Dim csvfile2 As String
         Dim registerAnswer As Windows.Forms.DialogResult
-        Dim LRLR() As String
+        Dim slotLetters() As String
         Dim MojiB As String
         Dim comb As Integer
         Dim combnum As String
@@ -468,14 +468,14 @@ Public Class Form4
 
         'コンボボックスオブジェクト定義
         ComboBoxes1 = New ComboBox() {ComboBox1, ComboBox4, ComboBox7, ComboBox10}
-        Comboes2 = New ComboBox() {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
+        ComboBoxes2 = New ComboBox() {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
         'ボタン定義
         Buttons1 = New Button() {Button1}
         '枚数定義
         numdown1 = New NumericUpDown() {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
         '出稿一覧オブジェクト定義
         DataGridViews1 = New DataGridView() {DataGridView1}
-        LRLR = New String() {"Ａ", "Ｂ", "Ｃ", "Ｄ"}
+        slotLetters = New String() {"Ａ", "Ｂ", "Ｃ", "Ｄ"}
 
         '出稿一覧枚数
         chosuu = DataGridView1.Rows.Count()
@@ -514,7 +514,7 @@ Public Class Form4
 
             ' Pink marks from an earlier attempt are cleared before checking again.
             ComboBoxes1(juuzof1).BackColor = Color.White
-            Comboes2(juuzof1).BackColor = Color.White
+            ComboBoxes2(juuzof1).BackColor = Color.White
             numdown1(juuzof1).BackColor = Color.White
         Next
 
@@ -527,9 +527,9 @@ Public Class Form4
             If ComboBoxes1(juuzof1).Text <> "アルバム選択" Then
                 ' A colour is only required when the chosen product has colour options. A product
                 ' with an empty colour list passes with "色選択" and is recorded as "---".
-                If Comboes2(juuzof1).Items.Count > 0 And _
-                   Comboes2(juuzof1).Text = "色選択" Then
-                    Comboes2(juuzof1).BackColor = Color.LightPink
+                If ComboBoxes2(juuzof1).Items.Count > 0 And _
+                   ComboBoxes2(juuzof1).Text = "色選択" Then
+                    ComboBoxes2(juuzof1).BackColor = Color.LightPink
                     ' A slot j (0 to 3) with a problem adds (j + 1) * 10 ^ (3 - j) once. Slot A
                     ' therefore writes 1 into the thousands digit, B writes 2 into the hundreds, C
                     ' writes 3 into the tens and D writes 4 into the units. Example: a missing
@@ -561,15 +561,15 @@ Public Class Form4
             'あり得ない設定の場合の処理
             For juuzof1 = 1 To 4
                 ComboBoxes1(juuzof1 - 1).BackColor = Color.White
-                Comboes2(juuzof1 - 1).BackColor = Color.White
+                ComboBoxes2(juuzof1 - 1).BackColor = Color.White
                 numdown1(juuzof1 - 1).BackColor = Color.White
-                ' The digit position picks the slot, and the digit value minus one indexes LRLR.
+                ' The digit position picks the slot, and the digit value minus one indexes slotLetters.
                 ' The message lists the flagged slots in A to D order.
                 combnum = Mid(TextJ, juuzof1, 1)
                 '数が0ではない場合
                 If Val(combnum) > 0 Then
                     comb = Val(combnum) - 1
-                    msgS = msgS & LRLR(comb) & " "
+                    msgS = msgS & slotLetters(comb) & " "
                 End If
             Next
             msgS = msgS & "の設定を確認してください。"
@@ -586,8 +586,8 @@ Public Class Form4
                     If ComboBoxes1(comb).Text = "アルバム選択" And ComboBoxes1(comb).Enabled = True Then
                         ComboBoxes1(comb).BackColor = Color.LightPink          'カレント色明
                     End If
-                    If Comboes2(comb).Text = "色選択" And Comboes2(comb).Enabled = True Then
-                        Comboes2(comb).BackColor = Color.LightPink              'カレント色明
+                    If ComboBoxes2(comb).Text = "色選択" And ComboBoxes2(comb).Enabled = True Then
+                        ComboBoxes2(comb).BackColor = Color.LightPink              'カレント色明
                     End If
                     If numdown1(comb).Value = 0 And numdown1(comb).Enabled = True Then
                         numdown1(comb).BackColor = Color.LightPink
@@ -1193,7 +1193,7 @@ error1:
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox4.SelectedIndexChanged, ComboBox7.SelectedIndexChanged, ComboBox10.SelectedIndexChanged
         Dim ComboBoxes1() As ComboBox
-        Dim Comboes2() As ComboBox
+        Dim ComboBoxes2() As ComboBox
         Dim numd1() As NumericUpDown
         Dim Num As Integer
         Num = 0
@@ -1211,14 +1211,14 @@ error1:
         End If
 
         ComboBoxes1 = New ComboBox() {ComboBox1, ComboBox4, ComboBox7, ComboBox10}
-        Comboes2 = New ComboBox() {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
+        ComboBoxes2 = New ComboBox() {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
         numd1 = New NumericUpDown() {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
 
         Dim AITitle1 As String
         Dim ALSiza1 As String
         Dim ALColor1 As String
         Dim ALSiza2() As String
-        Comboes2(Num).Items.Clear()
+        ComboBoxes2(Num).Items.Clear()
         If ComboBoxes1(Num).Text <> "アルバム選択" Then
             AITitle1 = ComboBoxes1(Num).SelectedItem.ToString
             ALSiza1 = ""
@@ -1233,11 +1233,11 @@ error1:
                     ALSiza2 = ALColor1.Split("/"c)
 
                     For i = 0 To ALSiza2.Length - 1
-                        Comboes2(Num).Items.Add(ALSiza2(i))
+                        ComboBoxes2(Num).Items.Add(ALSiza2(i))
                     Next
                 End If
             End If
-            Comboes2(Num).Text = "色選択"
+            ComboBoxes2(Num).Text = "色選択"
         End If
         EnableC()
     End Sub
@@ -1296,19 +1296,19 @@ error1:
         End If
     End Sub
     ''' <summary>
-    ''' Handles the counts of A to C only. ComboBoxes1, Comboes2 and GroupBoxes1 start at slot B, so
+    ''' Handles the counts of A to C only. ComboBoxes1, ComboBoxes2 and GroupBoxes1 start at slot B, so
     ''' index num means the slot after the changed one. A positive count opens that next slot, and
     ''' if it has no product its colour and count are reset and disabled.
     ''' </summary>
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged, NumericUpDown2.ValueChanged, NumericUpDown3.ValueChanged
         Dim ComboBoxes1() As ComboBox
-        Dim Comboes2() As ComboBox
+        Dim ComboBoxes2() As ComboBox
         Dim numd1() As NumericUpDown
         Dim GroupBoxes1() As GroupBox
         Dim num As Integer
 
         ComboBoxes1 = New ComboBox() {ComboBox4, ComboBox7, ComboBox10}
-        Comboes2 = New ComboBox() {ComboBox6, ComboBox9, ComboBox12}
+        ComboBoxes2 = New ComboBox() {ComboBox6, ComboBox9, ComboBox12}
         GroupBoxes1 = New GroupBox() {GroupBox2, GroupBox3, GroupBox4}
 
         num = 0
@@ -1329,14 +1329,14 @@ error1:
             GroupBoxes1(num).Enabled = True
             ComboBoxes1(num).Enabled = True
             If ComboBoxes1(num).Text <> "アルバム選択" Then
-                Comboes2(num).Enabled = True
+                ComboBoxes2(num).Enabled = True
                 numd1(num + 1).Enabled = True
             Else
-                Comboes2(num).Text = "色選択"
+                ComboBoxes2(num).Text = "色選択"
                 ' This raises ValueChanged for the next count when the value changes, so the reset
                 ' runs down the chain. NumericUpDown4 has no handler here, which ends it.
                 numd1(num + 1).Value = 0
-                Comboes2(num).Enabled = False
+                ComboBoxes2(num).Enabled = False
                 numd1(num + 1).Enabled = False
             End If
         ElseIf num = 0 Then
@@ -1396,7 +1396,7 @@ error1:
     End Sub
 
     Private Sub ComboBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.TextChanged, ComboBox6.TextChanged, ComboBox9.TextChanged, ComboBox12.TextChanged
-        Dim Comboes2() As ComboBox
+        Dim ComboBoxes2() As ComboBox
         Dim num As Integer
         num = 0
         If sender.Equals(ComboBox3) Then
@@ -1411,8 +1411,8 @@ error1:
         If sender.Equals(ComboBox12) Then
             num = 3
         End If
-        Comboes2 = New ComboBox() {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
-        If Comboes2(num).SelectedIndex = -1 Then
+        ComboBoxes2 = New ComboBox() {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
+        If ComboBoxes2(num).SelectedIndex = -1 Then
         End If
 
     End Sub
