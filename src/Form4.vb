@@ -666,7 +666,7 @@ Public Class Form4
         Dim period As String
         Dim dir2 As String
         Dim KakuchoName2 As IO.FileInfo
-        Dim DataGridView2 As Windows.Forms.DataGridView
+        Dim imageGrid As Windows.Forms.DataGridView
         Dim juuzof1 As Integer
         Dim user_pass As String
         Dim path3 As String
@@ -683,9 +683,9 @@ Public Class Form4
 
 
         period = Now.ToString("yyyyMMdd_") & OrderCount.ToString("0000")
-        DataGridView2 = Me.DataGridView1
+        imageGrid = Me.DataGridView1
         juuzof1 = 0
-        chosuu = DataGridView2.Rows.Count
+        chosuu = imageGrid.Rows.Count
         user_pass = LoginID & "_" & LoginPW
         path3 = serverftp2 & "order/" & user_pass
         firstpath = ""
@@ -701,7 +701,7 @@ Public Class Form4
         'パスCSV書き出し
         juuzof1 = 0
         Dim gazojouho As String
-        Dim System1 As String
+        Dim localCsvPath As String
 
         ReDim rireki1(26)
         gazojouho = ""
@@ -709,13 +709,13 @@ Public Class Form4
             ' Label10 shows progress through the rows and ends at the row count.
             Label10.Text = "コマ数：" & (i + 1).ToString
             Application.DoEvents()
-            dir2 = DataGridView2(3, i).Value
+            dir2 = imageGrid(3, i).Value
             KakuchoName2 = New IO.FileInfo(dir2)
             ' Each grid row adds "*", full path, "*", file name, "*", SubDir. Two rows give
             ' "*p1*n1*s1*p2*n2*s2", with a leading "*" and no other separator between rows.
             gazojouho = gazojouho & "*" & dir2
             ei1 = KakuchoName2.Extension
-            gazojouho = gazojouho & "*" & KakuchoName2.Name & "*" & DataGridView2(4, i).Value
+            gazojouho = gazojouho & "*" & KakuchoName2.Name & "*" & imageGrid(4, i).Value
         Next
 
         rireki1(21) = gazojouho
@@ -826,7 +826,7 @@ Public Class Form4
 
         gazoIN = "TRUE,発注待機"
 
-        System1 = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        localCsvPath = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
         If watashi1 = 1 Then
             rireki1(1) = "注文エラー"
             Button1.Text = "注文エラー"
@@ -842,7 +842,7 @@ Public Class Form4
         gazoIN = gazoIN & "," & gazojouho & ",,,"
 
         ' The writer appends and creates the file on first use.
-        sw1 = New System.IO.StreamWriter(System1, True, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        sw1 = New System.IO.StreamWriter(localCsvPath, True, System.Text.Encoding.GetEncoding("Shift_JIS"))
         sw1.WriteLine(gazoIN)
         sw1.Close()
 
@@ -863,7 +863,7 @@ Public Class Form4
         Dim period As String
         Dim dir2 As String
         Dim KakuchoName2 As IO.FileInfo
-        Dim DataGridView2 As Windows.Forms.DataGridView
+        Dim imageGrid As Windows.Forms.DataGridView
         Dim juuzof1 As Integer
         Dim user_pass As String
         Dim path3 As String
@@ -877,49 +877,49 @@ Public Class Form4
 
 
         period = Now.ToString("yyyyMMdd_") & OrderCount.ToString("0000")
-        DataGridView2 = Me.DataGridView1
+        imageGrid = Me.DataGridView1
         juuzof1 = 0
-        chosuu = DataGridView2.Rows.Count
+        chosuu = imageGrid.Rows.Count
         user_pass = LoginID & "_" & LoginPW
         path3 = serverftp2 & "order/" & user_pass
         firstpath = ""
         firstpath2 = path3 & "/"
         dir2 = ""
         ei1 = ""
-        Dim ginkou2 As String
-        Dim ginkou3 As System.IO.StreamWriter
-        Dim System0 As String
-        Dim System1 As String
-        Dim System3 As String
+        Dim imageInfoText As String
+        Dim imageInfoWriter As System.IO.StreamWriter
+        Dim imageUrl As String
+        Dim localCsvPath As String
+        Dim localFilePath As String
         Dim csvname As String
 
-        ginkou2 = ""
+        imageInfoText = ""
 
         SW2 = New System.IO.StreamWriter(kenshou1, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
         Button1.Text = "画像アップロード中"
         For i = 0 To chosuu - 1
             Label10.Text = "コマ数：" & (i + 1).ToString
             Application.DoEvents()
-            dir2 = DataGridView2(3, i).Value
+            dir2 = imageGrid(3, i).Value
 
             KakuchoName2 = New IO.FileInfo(dir2)
             ei1 = KakuchoName2.Extension
-            System0 = path3 & "/" & period & "_" & i.ToString & ei1
+            imageUrl = path3 & "/" & period & "_" & i.ToString & ei1
 
-            uploadMain(dir2, System0)  '発注CSV
+            uploadMain(dir2, imageUrl)  '発注CSV
 
             'ログファイルに書き出し
-            SW2.WriteLine(System0)
-            ginkou2 = ginkou2 & i.ToString & ei1 & "," & DataGridView2(2, i).Value & vbCrLf
+            SW2.WriteLine(imageUrl)
+            imageInfoText = imageInfoText & i.ToString & ei1 & "," & imageGrid(2, i).Value & vbCrLf
         Next
 
-        System1 = "C:/Zalrivik_Album/image_info.csv"
-        ginkou3 = New System.IO.StreamWriter(System1, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
-        ginkou3.Write(ginkou2)
-        ginkou3.Close()
+        localCsvPath = "C:/Zalrivik_Album/image_info.csv"
+        imageInfoWriter = New System.IO.StreamWriter(localCsvPath, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        imageInfoWriter.Write(imageInfoText)
+        imageInfoWriter.Close()
 
         csvname = serverftp2 & user_pass & "/" & OrderCount.ToString("0000") & "_image_info.csv"
-        uploadMain(System1, csvname)  '発注CSV
+        uploadMain(localCsvPath, csvname)  '発注CSV
         SW2.WriteLine(csvname)
 
 
@@ -938,9 +938,9 @@ Public Class Form4
 
 
         csvname = serverftp2 & user_pass & "/" & OrderCount.ToString("0000") & "_order_info.csv"
-        System3 = "C:/Zalrivik_Album/order_info.csv"
+        localFilePath = "C:/Zalrivik_Album/order_info.csv"
 
-        sw1 = New System.IO.StreamWriter(System3, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        sw1 = New System.IO.StreamWriter(localFilePath, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
         sw1.WriteLine("OP2")
         sw1.WriteLine(TextBox1.Text)
         sw1.WriteLine(bikouIN)
@@ -965,12 +965,12 @@ Public Class Form4
         End If
 
         sw1.Close()
-        uploadMain(System3, csvname)  '発注CSV
+        uploadMain(localFilePath, csvname)  '発注CSV
         SW2.WriteLine(csvname)
         '終了ファイル
         csvname = serverftp2 & user_pass & "/" & OrderCount.ToString("0000") & "_END.txt"
-        System3 = "C:/Zalrivik_Album/END.txt"
-        uploadMain(System3, csvname)  '発注CSV
+        localFilePath = "C:/Zalrivik_Album/END.txt"
+        uploadMain(localFilePath, csvname)  '発注CSV
         SW2.WriteLine(csvname)
         SW2.Close()
         watashi1 = 0
@@ -1050,7 +1050,7 @@ Public Class Form4
 
         gazoIN = "発注"
 
-        System1 = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
+        localCsvPath = "C:/Zalrivik_Album/注文履歴_" & LoginID & "_" & LoginPW & ".csv"
         If watashi1 = 1 Then
             rireki1(1) = "注文エラー"
             Button1.Text = "注文エラー"
@@ -1060,7 +1060,7 @@ Public Class Form4
             gazoIN = gazoIN & "," & rireki1(i)
         Next
 
-        sw1 = New System.IO.StreamWriter(System1, True, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        sw1 = New System.IO.StreamWriter(localCsvPath, True, System.Text.Encoding.GetEncoding("Shift_JIS"))
         sw1.WriteLine(gazoIN)
         sw1.Close()
 
