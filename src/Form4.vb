@@ -1217,7 +1217,7 @@ error1:
         Dim AITitle1 As String
         Dim ALSiza1 As String
         Dim ALColor1 As String
-        Dim ALSiza2() As String
+        Dim ALColors() As String
         ComboBoxes2(Num).Items.Clear()
         If ComboBoxes1(Num).Text <> "アルバム選択" Then
             AITitle1 = ComboBoxes1(Num).SelectedItem.ToString
@@ -1230,10 +1230,10 @@ error1:
                     ' A product without an ALITMColor entry leaves the list empty, and EnableC
                     ' then disables the colour box.
                     ALColor1 = ALColor1.Replace("／", "/")
-                    ALSiza2 = ALColor1.Split("/"c)
+                    ALColors = ALColor1.Split("/"c)
 
-                    For i = 0 To ALSiza2.Length - 1
-                        ComboBoxes2(Num).Items.Add(ALSiza2(i))
+                    For i = 0 To ALColors.Length - 1
+                        ComboBoxes2(Num).Items.Add(ALColors(i))
                     Next
                 End If
             End If
