@@ -1214,17 +1214,17 @@ error1:
         ComboBoxes2 = New ComboBox() {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
         numd1 = New NumericUpDown() {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
 
-        Dim AITitle1 As String
+        Dim ALTitle1 As String
         Dim ALSiza1 As String
         Dim ALColor1 As String
         Dim ALColors() As String
         ComboBoxes2(Num).Items.Clear()
         If ComboBoxes1(Num).Text <> "アルバム選択" Then
-            AITitle1 = ComboBoxes1(Num).SelectedItem.ToString
+            ALTitle1 = ComboBoxes1(Num).SelectedItem.ToString
             ALSiza1 = ""
             ALColor1 = ""
-            If ALITMColor.ContainsKey(AITitle1) Then
-                ALColor1 = ALITMColor(AITitle1)
+            If ALITMColor.ContainsKey(ALTitle1) Then
+                ALColor1 = ALITMColor(ALTitle1)
                 If ALColor1 <> "" Then
                     ' Full-width slashes become "/" before splitting, so "赤／青/白" gives 赤, 青 and 白.
                     ' A product without an ALITMColor entry leaves the list empty, and EnableC
