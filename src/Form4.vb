@@ -172,7 +172,7 @@ Public Class Form4
 
             dir1 = New IO.DirectoryInfo(fileName(0))                    'ドロップされたのフォルダーの情報をgetする
             ' The customer name comes from the folder that holds the first dropped file.
-            Dname2 = dir1.Parent.Name.ToString                        'フォルダーの名前
+            Dname2 = dir1.Parent.Name                        'フォルダーの名前
             ' The user is asked only when a real name that differs from the folder name is already
             ' typed. An empty box or the placeholder is overwritten without asking.
             If TextBox1.Text <> "" And TextBox1.Text <> "※必ずご記入ください" And TextBox1.Text <> Dname2 Then
@@ -245,7 +245,7 @@ Public Class Form4
             dir1 = New IO.DirectoryInfo(fileName(0))                    'ドロップされたのフォルダーの情報をgetする
 
             Dir1path = ""
-            Dname2 = dir1.Name.ToString                                 'フォルダーの名前
+            Dname2 = dir1.Name                                 'フォルダーの名前
             If TextBox1.Text <> "" And TextBox1.Text <> "※必ずご記入ください" And TextBox1.Text <> Dname2 Then
                 folderNameAnswer = MessageBox.Show("フォルダー名をお客様名にしますか？" & vbCrLf & vbCrLf & _
                                          "フォルダー名：" & Dname2, "フォルダー名⇒ファイル名", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -1172,9 +1172,7 @@ error1:
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim DataGridView3 As Windows.Forms.DataGridView
-        DataGridView3 = Me.DataGridView1
-        DataGridView3.Rows.Clear()
+        Me.DataGridView1.Rows.Clear()
         Button1.BackgroundImage = Nothing
         Label10.Text = "コマ数：0"
 
