@@ -170,10 +170,10 @@ retry2:
             currentRow2 = TextFieldParser14.ReadFields()
 
             ALITMR = CInt(Val(currentRow2(1)))
-            Dim Itmmj As Integer
-            For Itmmj = 0 To 10
-                If Itmmj < currentRow2.Length Then
-                    ALITM1(Itmmj, ALITMR) = currentRow2(Itmmj)
+            Dim column As Integer
+            For column = 0 To 10
+                If column < currentRow2.Length Then
+                    ALITM1(column, ALITMR) = currentRow2(column)
                 End If
             Next
             If Not currentRow2(3) = "" Then
@@ -299,7 +299,7 @@ retry:
         Dim url2 As String
         Dim disDirFile As String
         Dim ifile1 As String
-        Dim aorno As Boolean
+        Dim loginAllowed As Boolean
         Dim TextFieldParser2 As TextFieldParser
         Dim currentRow1() As String
         Dim sversion As String
@@ -313,7 +313,7 @@ retry:
 
         sversion = My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString & My.Application.Info.Version.Build.ToString
 
-        aorno = True
+        loginAllowed = True
 
         MaskedTextBox1.Enabled = True
         ComboBox1.Enabled = True
@@ -345,9 +345,9 @@ retry3:
 
             If currentRow1(0) = "0" Then
                 MessageBox.Show("現在サーバーメンテナンス作業中のためしばらくの間作業ができません。", "サーバーメンテナンス中", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                aorno = False
+                loginAllowed = False
             ElseIf Val(currentRow1(0)) > Val(sversion) Then
-                aorno = CType(currentRow1(2), Boolean)
+                loginAllowed = CType(currentRow1(2), Boolean)
 
                 WebBrowser1.Url = New Uri(ifile1)
 
@@ -357,12 +357,12 @@ retry3:
                 WebBrowser1.Visible = False
                 Label4.Visible = False
 
-                aorno = True
+                loginAllowed = True
             End If
 
-            MaskedTextBox1.Enabled = aorno
-            ComboBox1.Enabled = aorno
-            Button1.Enabled = aorno
+            MaskedTextBox1.Enabled = loginAllowed
+            ComboBox1.Enabled = loginAllowed
+            Button1.Enabled = loginAllowed
 
         End If
 
