@@ -45,7 +45,7 @@ Public Class Form2
         Dim currentRow2() As String
         Dim sFilePath As String
         Dim ALITMR As Integer
-        Dim downloadULR As String
+        Dim downloadURL As String
 
         intCount002 = 0     '2020.4.1 
 
@@ -55,7 +55,7 @@ Public Class Form2
         intCount002 = 0
 
         Do
-            downloadULR = serverftp2 & "IDPW/" & csvfile3
+            downloadURL = serverftp2 & "IDPW/" & csvfile3
 
             Try
                 My.Computer.Network.DownloadFile(serverftp2 & "IDPW/" & csvfile3, sFilePath, serverftp3, serverftp4, False, 10000, True)
@@ -84,13 +84,13 @@ retry1:
         LoginPW = MaskedTextBox1.Text
         toroku_ID = LoginID & "_" & LoginPW
 
-        Dim tempDir1 As String = "C:/Zalrivik_Album/SL/check.ini"
+        Dim checkFilePath As String = "C:/Zalrivik_Album/SL/check.ini"
         Dim url1 As String = serverftp2 & "order/" & toroku_ID & "/index.html"
         intCount002 = 0
 
         Do
             Try
-                My.Computer.Network.DownloadFile(url1, tempDir1, "albumuser", "<PASSWORD>", False, 1000, True)
+                My.Computer.Network.DownloadFile(url1, checkFilePath, "albumuser", "<PASSWORD>", False, 1000, True)
             Catch ex As Exception
                 intCount002 = intCount002 + 1
                 If intCount002 < 5 Then
@@ -146,8 +146,8 @@ retry2:
         intCount002 = 0     '2020.4.1 
 
         fileName1 = "C:/Zalrivik_Album/AlbumItems_" & LoginID & "_" & LoginPW & ".csv"
-        downloadULR = serverftp2 & "CustomerSettei/customerset_" & csvfile3
-        downloadMain(downloadULR, fileName1)
+        downloadURL = serverftp2 & "CustomerSettei/customerset_" & csvfile3
+        downloadMain(downloadURL, fileName1)
 
         If System.IO.File.Exists(fileName1) = False Then
             MsgBox("サーバー情報をダウンロードできません。")
@@ -191,8 +191,8 @@ retry2:
         '注文履歴データダウンロード
 
         fileName1 = "C:/Zalrivik_Album/注文履歴_" & csvfile3
-        downloadULR = serverftp2 & "log/log_" & csvfile3
-        downloadMain(downloadULR, fileName1)
+        downloadURL = serverftp2 & "log/log_" & csvfile3
+        downloadMain(downloadURL, fileName1)
 
         My.Settings.F2Chb1 = CheckBox1.Checked
         My.Settings.Save()
@@ -210,10 +210,10 @@ retry2:
 
 
         Dim file1 As String
-        Dim downloadULR As String
+        Dim downloadURL As String
         Dim intCount002 As Integer
 
-        downloadULR = serverftp2 & "info/index.htm"
+        downloadURL = serverftp2 & "info/index.htm"
         file1 = "C:/Zalrivik_Album/おしらせ.htm"
         intCount002 = 0
 
@@ -221,7 +221,7 @@ retry2:
 
         Do
             Try
-                My.Computer.Network.DownloadFile(downloadULR, file1, serverftp3, serverftp4, False, 10000, True)
+                My.Computer.Network.DownloadFile(downloadURL, file1, serverftp3, serverftp4, False, 10000, True)
             Catch ex As Exception
                 intCount002 = intCount002 + 1
                 If intCount002 < 11 Then
