@@ -205,8 +205,7 @@ retry2:
     End Sub
 
     Private Sub Form2_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        Dim verisionresult As FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly.Location)
-        Label5.Text = "バージョン：" & verisionresult.ProductVersion.ToString
+        Label5.Text = "バージョン：" & System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly.Location).ProductVersion.ToString
 
 
         Dim file1 As String
@@ -383,11 +382,7 @@ retry3:
     End Sub
 
     Private Sub 削除ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 削除ToolStripMenuItem.Click
-        Dim index0 As Integer
-
-        index0 = ComboBox1.SelectedIndex
-
-        If index0 < 0 Then Exit Sub
+        If ComboBox1.SelectedIndex < 0 Then Exit Sub
 
         Dim avalue1 As String
         avalue1 = ComboBox1.SelectedItem.ToString
