@@ -171,7 +171,7 @@ retry2:
 
             ALITMR = CInt(Val(currentRow2(1)))
             Dim column As Integer
-            For column = 0 To 10
+            For column = 0 To UBound(ALITM1, 1)
                 If column < currentRow2.Length Then
                     ALITM1(column, ALITMR) = currentRow2(column)
                 End If
