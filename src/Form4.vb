@@ -658,9 +658,9 @@ Public Class Form4
         Clear1()
     End Sub
     'アップロード処理（発注）
-    Private Sub upload2(ByVal oo As Integer)
+    Private Sub upload2(ByVal operation As Integer)
         ' No upload happens here. It appends one line for the current order to the per-login
-        ' history CSV in Shift_JIS. It then opens Dialog2 when oo = 1 and otherwise shows the
+        ' history CSV in Shift_JIS. It then opens Dialog2 when operation = 1 and otherwise shows the
         ' completion message.
         Dim chosuu As Integer
         Dim period As String
@@ -846,9 +846,9 @@ Public Class Form4
         sw1.WriteLine(gazoIN)
         sw1.Close()
 
-        ' oo = 1 hands over to Dialog2 with Fwatashi = 1. Any other value only shows the
+        ' operation = 1 hands over to Dialog2 with Fwatashi = 1. Any other value only shows the
         ' completion message.
-        If oo = 1 Then
+        If operation = 1 Then
             Fwatashi = 1
             Dialog2.ShowDialog()
         Else
