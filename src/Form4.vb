@@ -87,8 +87,6 @@ Public Class Form4
 
         Dim isOK_Flg As Boolean = False
         Dim ALTitle As String = ""
-        Dim ALColor As String = ""
-        Dim ALSiza As String = ""
         ALITMName.Clear()
 
         ' The whole range is scanned; an empty row-0 entry is skipped rather than ending the loop.
@@ -97,8 +95,6 @@ Public Class Form4
                 isOK_Flg = ALITM1(0, i)
                 If isOK_Flg = True Then
                     ALTitle = ALITM1(2, i)
-                    ALColor = ALITM1(4, i)
-                    ALSiza = ALITM1(5, i)
                     If Not (ALITMName.ContainsKey(ALTitle)) Then
                         ALITMName.Add(ALTitle, True)
                         ComboBox1.Items.Add(ALTitle)
@@ -130,9 +126,7 @@ Public Class Form4
     Private Sub Button1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Button1.DragDrop, DataGridView1.DragDrop
         Dim dir1 As IO.DirectoryInfo
         Dim KakuchoName2 As IO.FileInfo
-        Dim ofn1 As Integer
 
-        Dim Fname3 As String
         Dim Dir1path As String
         Dim folderNameAnswer As Windows.Forms.DialogResult
         Dim juufuku As Integer
@@ -144,25 +138,16 @@ Public Class Form4
         Dim po As Integer
         Dim Dname3 As String
         Dim parentNameAnswer As Windows.Forms.DialogResult
-        Dim fomo3 As String
         Dim po2 As Integer
         Dim duplicateAnswer As Windows.Forms.DialogResult
         Dim chosuuCount As Integer
-
-        Dim fn2 As Integer
-        Dim fn3 As Integer
 
         '入力したファイルまたはフォルダのパスとファイル名を取得
         Dim fileName() As String
 
         fileName = e.Data.GetData(DataFormats.FileDrop, False)
         DataGridView1_1 = Me.DataGridView1
-        fomo3 = ""
-        fn2 = 0
         chosuuCount = 0
-        fn3 = 0
-        ofn1 = 0
-        Fname3 = ""
         Dname2 = ""
         juufuku = 0
 
@@ -338,15 +323,10 @@ Public Class Form4
 
         Dim po As Integer
         Dim po2 As Integer
-        Dim foname1 As String
         Dim juufuku As Integer
         Dim DataGridView1_1 As Windows.Forms.DataGridView
-        Dim chosuu As Integer
         Dim chosuuCount As Integer
         Dim duplicateAnswer As Windows.Forms.DialogResult
-        Dim fi As String
-        Dim fn2 As Integer
-        Dim fn3 As Integer
 
         OpenFileDialog1.Title = "画像ファイルを選択してください。"
         OpenFileDialog1.InitialDirectory = ""
@@ -360,12 +340,7 @@ Public Class Form4
             Dim KakuchoName2 As IO.FileInfo
             DataGridView1_1 = Me.DataGridView1
 
-            foname1 = ""
-            chosuu = 0
             chosuuCount = 0
-            fn2 = 0
-            fn3 = 0
-            fi = ""
             juufuku = 0
 
             If System.IO.Directory.Exists(files(0)) = False Then
