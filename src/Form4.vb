@@ -399,14 +399,11 @@ Public Class Form4
         Dim Buttons1() As Button
         Dim ComboBoxes1() As ComboBox
         Dim ComboBoxes2() As ComboBox
-        Dim DataGridViews1() As DataGridView
         Dim numdown1() As NumericUpDown
         Dim chosuu As Integer
         Dim juuzof1 As Integer
-        Dim csvfile2 As String
         Dim registerAnswer As Windows.Forms.DialogResult
         Dim slotLetters() As String
-        Dim MojiB As String
         Dim comb As Integer
         Dim combnum As String
         Dim TextJ As String
@@ -423,12 +420,10 @@ Public Class Form4
         Application.DoEvents()
 
         '初期化
-        csvfile2 = "発注"
         '発注オペレーション初期設定(=0)
         OPE2 = 0
         If sender.Equals(Button3) Then
             OPE2 = 0
-            csvfile2 = "登録"
         End If
         If sender.Equals(Button7) Then
             OPE2 = 1
@@ -448,16 +443,12 @@ Public Class Form4
         Buttons1 = New Button() {Button1}
         '枚数定義
         numdown1 = New NumericUpDown() {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
-        '出稿一覧オブジェクト定義
-        DataGridViews1 = New DataGridView() {DataGridView1}
         slotLetters = New String() {"Ａ", "Ｂ", "Ｃ", "Ｄ"}
 
         '出稿一覧枚数
         chosuu = DataGridView1.Rows.Count()
         '設定漏れカウント初期化
         GOKEI1 = 0
-
-        MojiB = "C:/Zalrivik_Album/ordercount.csv"
 
         '出稿データ確認
         If chosuu = 0 Then
@@ -839,11 +830,8 @@ Public Class Form4
         Dim dir2 As String
         Dim KakuchoName2 As IO.FileInfo
         Dim imageGrid As Windows.Forms.DataGridView
-        Dim juuzof1 As Integer
         Dim user_pass As String
         Dim path3 As String
-        Dim firstpath As String
-        Dim firstpath2 As String
         Dim ei1 As String
         Dim gazoIN As String
         Dim bikouIN As String
@@ -853,12 +841,9 @@ Public Class Form4
 
         period = Now.ToString("yyyyMMdd_") & OrderCount.ToString("0000")
         imageGrid = Me.DataGridView1
-        juuzof1 = 0
         chosuu = imageGrid.Rows.Count
         user_pass = LoginID & "_" & LoginPW
         path3 = serverftp2 & "order/" & user_pass
-        firstpath = ""
-        firstpath2 = path3 & "/"
         dir2 = ""
         ei1 = ""
         Dim imageInfoText As String
@@ -1113,13 +1098,6 @@ error1:
         ' This must come first because Button6.PerformClick only raises Click when the button can
         ' be selected, and a disabled button cannot.
         EnableChang1(True)
-        Dim ComboBoxes1() As ComboBox
-        Dim ComboBoxes2() As ComboBox
-        Dim numd1() As NumericUpDown
-
-        ComboBoxes1 = New ComboBox() {ComboBox1, ComboBox4, ComboBox7, ComboBox10}
-        ComboBoxes2 = New ComboBox() {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
-        numd1 = New NumericUpDown() {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
 
         EnableC()
 
@@ -1167,7 +1145,6 @@ error1:
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox4.SelectedIndexChanged, ComboBox7.SelectedIndexChanged, ComboBox10.SelectedIndexChanged
         Dim ComboBoxes1() As ComboBox
         Dim ComboBoxes2() As ComboBox
-        Dim numd1() As NumericUpDown
         Dim Num As Integer
         Num = 0
         If sender.Equals(ComboBox1) Then
@@ -1185,16 +1162,13 @@ error1:
 
         ComboBoxes1 = New ComboBox() {ComboBox1, ComboBox4, ComboBox7, ComboBox10}
         ComboBoxes2 = New ComboBox() {ComboBox3, ComboBox6, ComboBox9, ComboBox12}
-        numd1 = New NumericUpDown() {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4}
 
         Dim ALTitle1 As String
-        Dim ALSiza1 As String
         Dim ALColor1 As String
         Dim ALColors() As String
         ComboBoxes2(Num).Items.Clear()
         If ComboBoxes1(Num).Text <> "アルバム選択" Then
             ALTitle1 = ComboBoxes1(Num).SelectedItem.ToString
-            ALSiza1 = ""
             ALColor1 = ""
             If ALITMColor.ContainsKey(ALTitle1) Then
                 ALColor1 = ALITMColor(ALTitle1)
