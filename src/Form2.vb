@@ -232,15 +232,11 @@ retry:
         Loop
 
         Dim DefID As String
-        Dim DefPW As String
         Dim loginID As String
-        Dim loginPW As String
 
         DefID = My.Settings.DefID
-        DefPW = My.Settings.DefPW
 
         loginID = My.Settings.loginID
-        loginPW = My.Settings.loginPW
 
         Dim listID() As String
         Dim dl As Integer
@@ -293,7 +289,6 @@ retry:
         '2015/8/29 : バージョンアップチェック close()
 
         Dim retrycount As Integer
-        Dim verup As Integer
         Dim url1 As String
         Dim url2 As String
         Dim disDirFile As String
@@ -304,7 +299,6 @@ retry:
         Dim sversion As String
 
         retrycount = 0
-        verup = 0
         url1 = My.Settings.UpgradeURL & "Album_neo_up.exe"
         url2 = My.Settings.UpgradeURL & "upgrade.ini"
         disDirFile = "C:/Zalrivik_Album"
@@ -391,10 +385,8 @@ retry3:
         Application.DoEvents()
 
         Dim loginID As String
-        Dim loginPW As String
 
         loginID = My.Settings.loginID
-        loginPW = My.Settings.loginPW
 
         Dim listID() As String
 
