@@ -62,7 +62,7 @@ Partial Public Class Form5
     Friend WithEvents Button301 As System.Windows.Forms.Button
     Friend WithEvents Button201 As System.Windows.Forms.Button
 
-    Private Sub Form4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The designer text is used as a format pattern, so it needs {0} and {1} placeholders;
         ' version 2.3 fills them with 2 and 3. A stray brace that is not a placeholder throws
         ' FormatException.
