@@ -7,7 +7,7 @@ Imports Microsoft.VisualBasic.FileIO
 Partial Public Class Form5
     Inherits System.Windows.Forms.Form
 
-    Private Sub upload2(ByVal oo As Integer)
+    Private Sub upload2(ByVal operation As Integer)
         Dim now1 As Date = Now
         Dim orderId As String
         orderId = now1.ToString("yyyyMMdd_") & OrderCount.ToString("0000")
@@ -119,7 +119,7 @@ Partial Public Class Form5
         Dim writer As StreamWriter = New StreamWriter(riki1, True, System.Text.Encoding.GetEncoding("Shift_JIS"))
         writer.WriteLine(rirekih)
         writer.Close()
-        If oo = 1 Then
+        If operation = 1 Then
             Fwatashi = 1
             Dialog2.ShowDialog()
         Else
