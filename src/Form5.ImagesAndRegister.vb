@@ -142,13 +142,6 @@ Partial Public Class Form5
             ' Searches every subfolder of the dropped folder.
             For Each filename1 As String In System.IO.Directory.GetFiles(VDropfile1(0), "*.*", IO.SearchOption.AllDirectories)
                 VNamae = New System.IO.FileInfo(filename1)
-                If VNamae.Extension.ToLower = ".jpg" Or VNamae.Extension.ToLower = ".jpeg" Or VNamae.Extension.ToLower = ".tif" Or VNamae.Extension.ToLower = ".tiff" Or VNamae.Extension.ToLower = ".bmp" Or VNamae.Extension.ToLower = ".psd" Or VNamae.Extension.ToLower = ".raw" Or VNamae.Extension.ToLower = ".gif" Then
-                    VDuplicateChoice = VDuplicateChoice + 1
-                End If
-            Next
-            VDuplicateChoice = 0
-            For Each filename1 As String In System.IO.Directory.GetFiles(VDropfile1(0), "*.*", IO.SearchOption.AllDirectories)
-                VNamae = New System.IO.FileInfo(filename1)
                 VAlreadyListed = 0
                 If VDuplicateChoice = 0 Then
                     For j As Integer = 0 To VSlotGrid.Rows.Count - 1
